@@ -31,31 +31,31 @@ Partial Class ufrmwwOrder
     Friend WithEvents btnSXRQ As System.Windows.Forms.Button
     Protected Friend WithEvents dgvMain As System.Windows.Forms.DataGridView
     Friend WithEvents txtKHHM As System.Windows.Forms.TextBox
-    Protected Friend WithEvents adtMX1 As System.Data.OleDb.OleDbDataAdapter
-    Friend WithEvents OleDbCommand5 As System.Data.OleDb.OleDbCommand
-    Friend WithEvents OleDbCommand6 As System.Data.OleDb.OleDbCommand
-    Friend WithEvents OleDbCommand7 As System.Data.OleDb.OleDbCommand
-    Friend WithEvents OleDbCommand8 As System.Data.OleDb.OleDbCommand
-    Friend WithEvents OleDbCommand1 As System.Data.OleDb.OleDbCommand
+    Protected Friend WithEvents adtMX1 As OleDb.OleDbDataAdapter
+    Friend WithEvents OleDbCommand5 As OleDb.OleDbCommand
+    Friend WithEvents OleDbCommand6 As OleDb.OleDbCommand
+    Friend WithEvents OleDbCommand7 As OleDb.OleDbCommand
+    Friend WithEvents OleDbCommand8 As OleDb.OleDbCommand
+    Friend WithEvents OleDbCommand1 As OleDb.OleDbCommand
     Friend WithEvents txtMemo As System.Windows.Forms.TextBox
-    Friend WithEvents OleDbCommand4 As System.Data.OleDb.OleDbCommand
-    Friend WithEvents OleDbCommand2 As System.Data.OleDb.OleDbCommand
-    Friend WithEvents OleDbCommand3 As System.Data.OleDb.OleDbCommand
+    Friend WithEvents OleDbCommand4 As OleDb.OleDbCommand
+    Friend WithEvents OleDbCommand2 As OleDb.OleDbCommand
+    Friend WithEvents OleDbCommand3 As OleDb.OleDbCommand
     Friend WithEvents txtYQRQ As System.Windows.Forms.TextBox
     Friend WithEvents Label31 As System.Windows.Forms.Label
     Friend WithEvents btnYQRQ As System.Windows.Forms.Button
     Friend WithEvents tab3 As System.Windows.Forms.TabPage
-    Protected Friend WithEvents adtMX2 As System.Data.OleDb.OleDbDataAdapter
-    Friend WithEvents OleDbCommand9 As System.Data.OleDb.OleDbCommand
-    Friend WithEvents OleDbCommand10 As System.Data.OleDb.OleDbCommand
-    Friend WithEvents OleDbCommand11 As System.Data.OleDb.OleDbCommand
-    Friend WithEvents OleDbCommand12 As System.Data.OleDb.OleDbCommand
+    Protected Friend WithEvents adtMX2 As OleDb.OleDbDataAdapter
+    Friend WithEvents OleDbCommand9 As OleDb.OleDbCommand
+    Friend WithEvents OleDbCommand10 As OleDb.OleDbCommand
+    Friend WithEvents OleDbCommand11 As OleDb.OleDbCommand
+    Friend WithEvents OleDbCommand12 As OleDb.OleDbCommand
     Protected Friend WithEvents dgv3 As System.Windows.Forms.DataGridView
-    Friend WithEvents OleDbCommand13 As System.Data.OleDb.OleDbCommand
-    Friend WithEvents OleDbCommand16 As System.Data.OleDb.OleDbCommand
-    Friend WithEvents OleDbCommand14 As System.Data.OleDb.OleDbCommand
-    Friend WithEvents OleDbCommand15 As System.Data.OleDb.OleDbCommand
-    Protected Friend WithEvents adtMX3 As System.Data.OleDb.OleDbDataAdapter
+    Friend WithEvents OleDbCommand13 As OleDb.OleDbCommand
+    Friend WithEvents OleDbCommand16 As OleDb.OleDbCommand
+    Friend WithEvents OleDbCommand14 As OleDb.OleDbCommand
+    Friend WithEvents OleDbCommand15 As OleDb.OleDbCommand
+    Protected Friend WithEvents adtMX3 As OleDb.OleDbDataAdapter
     Friend WithEvents Label36 As System.Windows.Forms.Label
     Friend WithEvents btnXkh As System.Windows.Forms.Button
     Friend WithEvents Panel1 As System.Windows.Forms.Panel

@@ -1,4 +1,4 @@
-Imports System.Data.OleDb
+Imports OleDb
 Imports MicoLibrary
 Partial Public Class ufrmwwOrder
     Inherits RALBETRA.ufrmMore

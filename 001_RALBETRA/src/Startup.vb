@@ -1,0 +1,15 @@
+''' <summary>
+''' The start: opens pubConn from the ConnStr setting, asks for a login and runs the main window.
+''' </summary>
+Public Module Startup
+
+    Public Sub Main()
+        Application.EnableVisualStyles()
+        ShowTyp = CInt(readValue(Configuration.ConfigurationManager.AppSettings("ShowTyp"), "0"))
+        pubConn = New OleDbConnection(Configuration.ConfigurationManager.AppSettings("ConnStr"))
+        pubConn.Open()
+        If New ufrmLogin().ShowDialog() <> DialogResult.OK Then Exit Sub
+        Application.Run(New ufrmMain)
+    End Sub
+
+End Module
