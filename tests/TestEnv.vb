@@ -5,7 +5,7 @@
 ''' </summary>
 Public Module TestEnv
 
-    Public Const DbName As String = "ralbetra_test"
+    Public ReadOnly DbName As String = If(Environment.GetEnvironmentVariable("RALBETRA_TESTDB"), "ralbetra_test")
     Public Messages As New List(Of String)
     Public Answer As DialogResult = DialogResult.Yes
     Private ReadOnly pending As New List(Of KeyValuePair(Of Type, Action(Of Form)))
@@ -87,7 +87,7 @@ Public Module TestEnv
             Dim job = pending.FirstOrDefault(Function(p) p.Key Is frm.GetType)
             If job.Key IsNot Nothing Then
                 pending.Remove(job)
-                job.Value(frm)
+                job.Value.Invoke(frm)
             End If
         Next
     End Sub
