@@ -5,6 +5,8 @@ Public Module Startup
 
     Public Sub Main()
         Application.EnableVisualStyles()
+        ' An error in a handler is shown and the program goes on, as the framework does on Windows.
+        AddHandler Application.ThreadException, Sub(sender, e) MsgBox(readValue(e.Exception.Message, ShowTyp))
         ShowTyp = CInt(readValue(Configuration.ConfigurationManager.AppSettings("ShowTyp"), "0"))
         pubConn = New OleDbConnection(Configuration.ConfigurationManager.AppSettings("ConnStr"))
         pubConn.Open()

@@ -156,7 +156,7 @@ Public Class ufrmsysFace_WW
     End Sub
     Private Sub btn_1TB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Me.pnlClient.Focus()
-        System.Diagnostics.Process.Start(("http://shop.example"))
+        ShellOpen("http://shop.example")
     End Sub
     Private Sub btn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn13.Click, btn21_BM.Click, btn22_RY.Click, btn24.Click, btn42_YMJZ.Click, btn52_KMZB.Click, btn32.Click, Button5.Click, Button3.Click, Button6.Click, btn23.Click, btnOrder.Click, btnFJGF.Click, Button7.Click
         Me.pnlClient.Focus()
@@ -185,7 +185,7 @@ Public Class ufrmsysFace_WW
     Private Sub btn_1CS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_1CS.Click
         Me.pnlClient.Focus()
         Try
-            System.Diagnostics.Process.Start("tencent://Message/?menu=yes&exe=&uin=10001")
+            ShellOpen("tencent://Message/?menu=yes&exe=&uin=10001")
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
@@ -204,7 +204,7 @@ Public Class ufrmsysFace_WW
 
     Private Sub btn_1JC_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_1JC.Click
         Me.pnlClient.Focus()
-        System.Diagnostics.Process.Start("http://downloads.example/demo/tutorial.zip")
+        ShellOpen("http://downloads.example/demo/tutorial.zip")
     End Sub
 
     Private Sub btnBF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBF.Click
@@ -344,7 +344,7 @@ Public Class ufrmsysFace_WW
     End Sub
     Private Sub btn_1QQ_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_1QQ.Click
         Me.pnlClient.Focus()
-        System.Diagnostics.Process.Start((Application.StartupPath & "\help.chm"))
+        ShellOpen(Application.StartupPath & "\help.chm")
     End Sub
 
 End Class

@@ -342,7 +342,7 @@ Partial Public Class ufrmwwOrder
                 If MsgBox(readValue("成功下载至:" & strFile & ",是否立即打开?", ShowTyp), MsgBoxStyle.YesNo, readValue("提醒", ShowTyp)) = MsgBoxResult.No Then
                     Exit Sub
                 Else
-                    System.Diagnostics.Process.Start(strFile)
+                    ShellOpen(strFile)
                     closeAll(Me)
                     Exit Sub
                 End If

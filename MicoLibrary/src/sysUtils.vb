@@ -115,6 +115,15 @@ Public Module sysUtils
         frm.Dispose()
     End Sub
 
+    ''' <summary>
+    ''' Opens a document or URL with the desktop's opener, as Process.Start does on Windows. Mono looks
+    ''' the opener xdg-open up on PATH but does not run it, so under Mono it is started by name.
+    ''' </summary>
+    Public Function ShellOpen(ByVal strFile As String) As Process
+        If Type.GetType("Mono.Runtime") Is Nothing Then Return Process.Start(strFile)
+        Return Process.Start(New ProcessStartInfo("xdg-open", """" & strFile.Replace("\", "/") & """") With {.UseShellExecute = False})
+    End Function
+
     Public Sub showCursor(ByVal frm As Form)
         frm.Cursor = Cursors.WaitCursor
     End Sub
