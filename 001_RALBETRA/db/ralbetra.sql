@@ -199,56 +199,30 @@ CREATE TABLE tbsyssmslog (
     rdat    varchar(20)   -- when it was read
 );
 
--- spSMS: delivers the active messages (FLAG=1; only sysbh when it is not 0) to employee empid.
--- For each one its WSEL is run with #@EMPID# replaced by the id and "@intOutput=" dropped (a
--- plain select of the value); where the value equals WJG, an unread tbsyssmslog row is added
--- (EMPID, SMSBH, DAT today yyyy-MM-dd, JB). Returns the number of rows added.
-CREATE FUNCTION sms_deliver(p_sysbh bigint, p_empid integer) RETURNS integer
+-- spSMS(@sysbh, @empid, @str output): delivers the active messages (FLAG=1; only sysbh when it
+-- is not 0) to employee empid. For each one its WSEL is run with #@EMPID# replaced by the id and
+-- "@intOutput=" dropped (a plain select of the value); where the value equals WJG, an unread
+-- tbsyssmslog row is added (EMPID, SMSBH, DAT today yyyy-MM-dd, JB). The returned value, the
+-- number of rows added, is what the program's OleDb stand-in hands back in @str.
+CREATE FUNCTION spsms(p_sysbh bigint, p_empid integer) RETURNS varchar
 LANGUAGE plpgsql AS $$
 DECLARE
     r   record;
-    q   text;
     v   text;
-    hit boolean;
     n   integer := 0;
 BEGIN
     FOR r IN SELECT * FROM tbsyssms
              WHERE flag = 1 AND (coalesce(p_sysbh, 0) = 0 OR sysbh = p_sysbh) ORDER BY sysbh LOOP
-        q := replace(coalesce(r.wsel, ''), '#@EMPID#', coalesce(p_empid, 0)::text);
-        q := regexp_replace(q, '@intOutput\s*=\s*', '', 'gi');
-        BEGIN
-            EXECUTE q INTO v;
-        EXCEPTION WHEN others THEN
-            CONTINUE;   -- a message whose WSEL does not run is skipped
-        END;
-        BEGIN
-            hit := v::numeric = r.wjg::numeric;
-        EXCEPTION WHEN others THEN
-            hit := coalesce(v, '') = coalesce(r.wjg, '');
-        END;
-        IF hit THEN
+        EXECUTE regexp_replace(replace(coalesce(r.wsel, ''), '#@EMPID#', coalesce(p_empid, 0)::text),
+                               '@intOutput\s*=\s*', '', 'gi') INTO v;
+        IF coalesce(v, '') = coalesce(r.wjg::text, '') THEN
             INSERT INTO tbsyssmslog (empid, smsbh, dat, jb, hj, isxtold, issjold)
             VALUES (coalesce(p_empid, 0), r.sysbh, to_char(now(), 'YYYY-MM-DD'), coalesce(r.jb, 0), 0, 0, 0);
             n := n + 1;
         END IF;
     END LOOP;
-    RETURN n;
+    RETURN n::varchar;
 END $$;
-
--- Agreement with the OleDb stand-in (stubs/OleDb): the program runs
---   exeProc("spSMS", False, @sysbh BigInt, @empid Integer, @str VarChar Output)
--- (CommandType.StoredProcedure). Two forms exist so that either call works:
---   CALL spsms($1, $2, $3)                     -- procedure, @str passed and returned (INOUT)
---   SELECT * FROM spsms(sysbh := $1, empid := $2) -- function, its one column read into @str
--- (the second is what Npgsql 6 itself sends for StoredProcedure: output parameters are not sent,
--- and an output parameter not matched by column name takes the first unmatched column).
-CREATE PROCEDURE spsms(sysbh bigint, empid integer, INOUT str varchar)
-LANGUAGE plpgsql AS $$
-BEGIN
-    str := sms_deliver(sysbh, empid)::varchar;
-END $$;
-CREATE FUNCTION spsms(sysbh bigint, empid integer) RETURNS varchar
-LANGUAGE sql AS 'SELECT sms_deliver($1, $2)::varchar';
 
 -- ---------------------------------------------------------------- outsourced-processing orders
 -- Master (加工订单). SHZT/QRZT are the approval and closing statuses, SHPIC/QRPIC their
@@ -292,21 +266,7 @@ CREATE TABLE tbwword (
     finish boolean DEFAULT false
 );
 CREATE INDEX tbwword_ddno ON tbwword (ddno);
--- The order form's insert sends every column of its parameter list, NULL where the row has no
--- value; the statuses and flags then start as their defaults all the same.
-CREATE FUNCTION tbwword_defaults() RETURNS trigger LANGUAGE plpgsql AS $$
-BEGIN
-    NEW.exp := coalesce(NEW.exp, '0');
-    NEW.shzt := coalesce(NEW.shzt, '未审核');
-    NEW.qrzt := coalesce(NEW.qrzt, '未关闭');
-    NEW.qr := coalesce(NEW.qr, false);
-    NEW.shpic := coalesce(NEW.shpic, false);
-    NEW.qrpic := coalesce(NEW.qrpic, false);
-    NEW.finish := coalesce(NEW.finish, false);
-    RETURN NEW;
-END $$;
-CREATE TRIGGER tbwword_defaults BEFORE INSERT ON tbwword
-    FOR EACH ROW EXECUTE FUNCTION tbwword_defaults();
+
 
 -- Order lines; BH = the master's SYSBH.
 CREATE TABLE tbwwordet (
