@@ -7,7 +7,7 @@ Partial Public Class ufrmwwOrder
     Private Sub txtYZBH_DoubleClick(sender As Object, e As System.EventArgs) Handles txtYZBH.DoubleClick
         Dim o As New ufrmShowtip
         o.thisCheck = False : o.thisImport = True : o.thisCondition = True : o.thisFilter = ""
-        o.thisSql("員工編號,部門,員工姓名,籍貫,職務,手機,sysbh", "(部門<>N'away') and (zzzt=N'在职') ", "order by 員工姓名", "employees")
+        o.thisSql("員工編號,部門,員工姓名,籍貫,職務,手機,sysbh", "(部門<>N'away') and (zzzt=N'在职') ", "order by 員工姓名") = "employees"
         o.Tag = Me.Tag : pubTempHash2.Clear() : o.ShowDialog()
 
         '輸出：

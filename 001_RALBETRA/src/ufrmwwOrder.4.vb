@@ -149,7 +149,7 @@ Partial Public Class ufrmwwOrder
                 Else
                     dgvMain.Rows(e.RowIndex).Cells("JE").Value = dgvMain.Rows(e.RowIndex).Cells("SL").Value * dgvMain.Rows(e.RowIndex).Cells("DJ").Value
                 End If
-                dgvMain.CurrentCell = dgvMain.Rows(e.RowIndex).Cells("JE")
+                dgvMain.BeginInvoke(New MethodInvoker(Sub() dgvMain.CurrentCell = dgvMain.Rows(e.RowIndex).Cells("JE")))
             End If
             '金额合计
             txtXX.Text = CStr(DsMain.Tables("D1").Compute("sum(JE)", ""))

@@ -103,7 +103,7 @@ Public Module sysUtils
     ''' <summary>A date picker under the box; the chosen date goes into the box as yyyy-MM-dd.</summary>
     Public Sub showDat(ByVal txt As TextBox)
         Dim frm As New Form With {.FormBorderStyle = FormBorderStyle.FixedToolWindow, .StartPosition = FormStartPosition.Manual, _
-                                  .ShowInTaskbar = False, .Text = readValue("选择日期", ShowTyp)}
+                                  .ShowInTaskbar = False, .Text = readValue("选择日期", ShowTyp), .Font = txt.Font}
         Dim cal As New MonthCalendar With {.MaxSelectionCount = 1}
         Dim datTmp As Date
         If Date.TryParse(txt.Text, datTmp) Then cal.SetDate(datTmp)
