@@ -5,6 +5,7 @@ set -uo pipefail
 cd "$(dirname "$0")"
 command -v mono >/dev/null && command -v xvfb-run >/dev/null && command -v openbox >/dev/null && [ -d /usr/share/fonts/truetype/wqy ] || {
   apt-get update && DEBIAN_FRONTEND=noninteractive apt-get install -y mono-complete xvfb xauth openbox fonts-wqy-zenhei; } >/dev/null
+bash stubs/Report/printer.sh || exit 1
 bash stubs/postgres.sh ralbetra_test || exit 1
 dotnet build RALBETRA.sln -c Release -nologo -v q -clp:ErrorsOnly || exit 1
 out=tests/bin/Release/net48

@@ -10,7 +10,6 @@ Partial Public Class ufrmClose
     End Sub
 
     Friend Sub loadOrders()
-        If pubRead1 IsNot Nothing AndAlso Not pubRead1.IsClosed Then pubRead1.Close()
         Dim tb As New DataTable
         Dim adt As New OleDb.OleDbDataAdapter("select SYSBH, DDNO, DDRQ, KHJC, YDRQ, SHZT from tbwword where isnull(EXP,'') <> '9' order by DDNO", pubConn)
         adt.Fill(tb)
@@ -43,7 +42,6 @@ Partial Public Class ufrmClose
         If lstBh.Count = 0 Then MsgBox(readValue("请先勾选要关闭的订单！", ShowTyp)) : Exit Sub
         If MessageBox.Show(readValue("确定关闭勾选的" & lstBh.Count & "张订单吗？关闭后未交数量将被取消。", ShowTyp), readValue("提醒", ShowTyp), _
                            MessageBoxButtons.YesNo, MessageBoxIcon.Question) <> DialogResult.Yes Then Exit Sub
-        If pubRead1 IsNot Nothing AndAlso Not pubRead1.IsClosed Then pubRead1.Close()
         For Each lngBh As Long In lstBh
             Dim cmd As New OleDb.OleDbCommand("update tbwwordet set QXSL=isnull(QXSL,0)+(isnull(sl,0)-isnull(yrkl,0)+isnull(TCSL,0)-isnull(QXSL,0)) where bh=?", pubConn)
             cmd.Parameters.Add("@bh", OleDb.OleDbType.BigInt).Value = lngBh

@@ -10,7 +10,6 @@ Partial Public Class ufrmCwParam
     End Function
 
     Private Sub ufrmCwParam_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        If pubRead1 IsNot Nothing AndAlso Not pubRead1.IsClosed Then pubRead1.Close()
         For Each txt As TextBox In paramBoxes()
             Dim cmd As New OleDb.OleDbCommand("select val from tbsystyp where kind=?", pubConn)
             cmd.Parameters.Add("@kind", OleDb.OleDbType.VarChar).Value = CStr(txt.Tag)
@@ -20,7 +19,6 @@ Partial Public Class ufrmCwParam
 
     ''' <summary>Updates each parameter's row, inserting it when the kind has none yet.</summary>
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
-        If pubRead1 IsNot Nothing AndAlso Not pubRead1.IsClosed Then pubRead1.Close()
         Try
             Dim arrBox As TextBox() = paramBoxes()
             For i As Integer = 0 To arrBox.Length - 1

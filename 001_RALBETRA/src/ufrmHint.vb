@@ -55,9 +55,8 @@ Partial Public Class ufrmHint
         End Get
     End Property
 
-    ''' <summary>A command on pubConn, after the shared reader is closed.</summary>
+    ''' <summary>A command on pubConn with the user's empid as its first parameter.</summary>
     Private Function newCmd(ByVal strSql As String) As OleDb.OleDbCommand
-        If pubRead1 IsNot Nothing AndAlso Not pubRead1.IsClosed Then pubRead1.Close()
         Dim cmd As New OleDb.OleDbCommand(strSql, pubConn)
         cmd.Parameters.Add("@empid", OleDb.OleDbType.Integer).Value = CInt(Val(pubEmpId))
         Return cmd

@@ -6,7 +6,6 @@
 Partial Public Class ufrmSMS
 
     Private Sub ufrmSMS_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        If pubRead1 IsNot Nothing AndAlso Not pubRead1.IsClosed Then pubRead1.Close()
         ' The first entry, empid 0, sends to every user.
         Dim tbUser As New DataTable
         Dim adt As New OleDb.OleDbDataAdapter("select empid, yhgh, yhnam from tbsysuser where empid is not null order by yhgh", pubConn)
@@ -26,7 +25,6 @@ Partial Public Class ufrmSMS
 
     ''' <summary>Reloads the list, newest first.</summary>
     Friend Sub loadSMS()
-        If pubRead1 IsNot Nothing AndAlso Not pubRead1.IsClosed Then pubRead1.Close()
         Dim adt As New OleDb.OleDbDataAdapter("select l.dat as DAT, s.qtxt as TXT, " & _
             "case when isnull(l.isxtold,0)=0 and isnull(l.issjold,0)=0 then N'未读' else N'已读' end as ZT " & _
             "from tbsyssmslog l inner join tbsyssms s on s.sysbh=l.smsbh " & _

@@ -6,7 +6,6 @@ Partial Public Class ufrmXPwd
 
     ''' <summary>The stored password of the logged-in user ("" when none).</summary>
     Friend Shared Function userPwd() As String
-        If pubRead1 IsNot Nothing AndAlso Not pubRead1.IsClosed Then pubRead1.Close()
         Dim cmd As New OleDb.OleDbCommand("select pwd from tbsysuser where yhgh=?", pubConn)
         cmd.Parameters.Add("@yhgh", OleDb.OleDbType.VarChar).Value = pubEmpNo
         Return readValue(cmd.ExecuteScalar(), "")
