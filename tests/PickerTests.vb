@@ -12,10 +12,6 @@ Public Class PickerTests
     End Function
 
     ''' <summary>Runs a control's protected OnXxx as the user's action would.</summary>
-    Private Sub Raise(ByVal ctl As Control, ByVal strOn As String, ByVal e As EventArgs)
-        ctl.GetType.GetMethod(strOn, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ctl, {e})
-    End Sub
-
     ''' <summary>Picks the row whose cell strCol is strVal in the next picker and takes it with 确定.</summary>
     Private Sub PickRow(ByVal strCol As String, ByVal strVal As String, Optional ByVal rows As List(Of Integer) = Nothing)
         OnDialog(Of ufrmShowtip)(Sub(f)

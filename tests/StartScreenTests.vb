@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>The start screen ufrmsysFace_WW inside ufrmMain: rights, module events, message hint, ShowHint, notices, updater.</summary>
 <Collection("db")>
 Public Class StartScreenTests
@@ -15,11 +13,6 @@ Public Class StartScreenTests
     Private Function Hints() As List(Of ufrmHint)
         Return Application.OpenForms.OfType(Of ufrmHint).ToList
     End Function
-
-    Private Sub Raise(ByVal ctl As Control, ByVal strOn As String)
-        GetType(Control).GetMethod(strOn, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ctl, {EventArgs.Empty})
-        Pump(100)
-    End Sub
 
     <Fact>
     Public Sub RightsOnOpen()

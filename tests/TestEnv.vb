@@ -52,6 +52,12 @@ Public Module TestEnv
         pending.Add(New KeyValuePair(Of Type, Action(Of Form))(GetType(T), Sub(f) action(CType(f, T))))
     End Sub
 
+    ''' <summary>Raises a control's event through its protected On… method, as a user's action would.</summary>
+    Public Sub Raise(ByVal ctl As Control, ByVal strOn As String, Optional ByVal e As EventArgs = Nothing)
+        ctl.GetType.GetMethod(strOn, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(ctl, {If(e, EventArgs.Empty)})
+        Pump(100)
+    End Sub
+
     Public Sub Pump(ByVal ms As Integer)
         Dim datEnd As Date = Now.AddMilliseconds(ms)
         Do While Now < datEnd

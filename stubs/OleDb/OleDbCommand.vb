@@ -2,9 +2,6 @@
 ' OleDbCommand rewrites only the SQL Server forms that PostgreSQL lacks: "select top N" (-> limit N),
 ' convert(varchar,getdate(),23), "?" placeholders (-> $1, $2… bound in Parameters order), stored
 ' procedure calls with output parameters, and BACKUP/RESTORE DATABASE (-> pg_dump / pg_restore).
-Imports System.Diagnostics
-Imports System.Text
-Imports System.Text.RegularExpressions
 Imports Npgsql
 
 Namespace OleDb

@@ -1,7 +1,6 @@
 ' Stand-in for the OLE DB provider (System.Data.OleDb): this library hands the work to Npgsql on PostgreSQL.
 ' OleDbParameter keeps the designer's OLE DB type; on execution its value is converted to that type
 ' ("" -> NULL for numbers and dates, "1"/"0"/"True" -> boolean, text from numbers) and bound positionally.
-Imports System.Globalization
 Imports Npgsql
 Imports NpgsqlTypes
 
