@@ -91,6 +91,23 @@ Public Class StartScreenTests
     End Sub
 
     <Fact>
+    Public Sub MessageToOneUserReachesOnlyThatUser()
+        UseFreshDb()
+        Dim frmMain As ufrmMain = Nothing
+        Dim face As ufrmsysFace_WW = OpenFace(frmMain)
+        Assert.False(face.ShowHint("给张伟", 15))      ' USR01's employee 15; the sender gets nothing
+        Assert.Empty(Hints)
+        frmMain.Close()
+        OpenFace(frmMain)                                ' the sender logs in again
+        Assert.Empty(Hints)
+        frmMain.Close()
+        LoginAs("USR01")
+        OpenFace()
+        Assert.Equal("给张伟", Hints.Single.lblText.Text)
+        Assert.Equal("15", readValue(Scalar("select string_agg(empid::text, ',') from tbsyssmslog"), ""))
+    End Sub
+
+    <Fact>
     Public Sub NoticesAndUpdaterAnsweredNo()
         UseFreshDb()
         Dim frmMain As ufrmMain = Nothing

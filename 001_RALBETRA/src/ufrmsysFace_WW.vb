@@ -274,7 +274,8 @@ Public Class ufrmsysFace_WW
             empidPar.Size = 20
             empidPar.OleDbType = OleDb.OleDbType.Integer
             empidPar.Direction = ParameterDirection.Input
-            empidPar.Value = pubEmpId
+            ' spSMS delivers to the employee it runs for: the receiver, or the sender when it goes to everyone.
+            empidPar.Value = IIf(intEmpid = 0, pubEmpId, intEmpid)
             Dim strPar As New OleDb.OleDbParameter
             strPar.ParameterName = "@str"
             strPar.OleDbType = OleDb.OleDbType.VarChar
