@@ -120,6 +120,17 @@ Public Class ToolsTests
         Assert.Equal(0D, CDec(Scalar("select qxsl from tbwwordet where bh=9002")))
         Assert.Equal("WW-T2", CStr(frm.dgvOrder.Rows.Cast(Of DataGridViewRow).Single.Cells("DDNO").Value))
         frm.Dispose()
+        Assert.Equal("已关闭|SYS01|系统管理员|true", readValue(Scalar("select qrzt||'|'||qrgh||'|'||qrnam||'|'||qrpic from tbwword where sysbh=9001"), ""))
+        ' The order form shows it closed, and 反关闭 reopens it.
+        Dim frmOrder As New ufrmwwOrder With {.Tag = "200070"}
+        frmOrder.Show() : Pump(300)
+        frmOrder.dgvView.CurrentCell = frmOrder.dgvView.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("DDNO").Value) = "WW-T1").Cells("DDNO")
+        Raise(frmOrder.dgvView, "OnDoubleClick")
+        Assert.Equal("已关闭", frmOrder.txtQRZT.Text)
+        Assert.True(frmOrder.picQR.Visible)
+        frmOrder.btnUnChk.DropDownItems(1).PerformClick()
+        Assert.Equal("未关闭|0|0", readValue(Scalar("select qrzt||'|'||exp||'|'||qxsl::int from tbwword join tbwwordet on bh=sysbh where sysbh=9001"), ""))
+        frmOrder.Dispose()
     End Sub
 
 End Class

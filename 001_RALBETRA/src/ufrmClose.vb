@@ -1,7 +1,8 @@
 ''' <summary>
 ''' 关闭订单 (Tag 100870): the outsourced-processing orders not yet closed, each with a tick;
 ''' the ticked ones are closed the way the order form's 此单关闭 step closes one
-''' (ufrmwwOrder.oChkData): the lines' open quantity goes to QXSL and the order's EXP becomes '9'.
+''' (ufrmwwOrder.oChkData and step 2 of its settings): the lines' open quantity goes to QXSL, the
+''' order's EXP becomes '9' and its closing status, user, date and stamp are set.
 ''' </summary>
 Partial Public Class ufrmClose
 
@@ -46,7 +47,12 @@ Partial Public Class ufrmClose
             Dim cmd As New OleDb.OleDbCommand("update tbwwordet set QXSL=isnull(QXSL,0)+(isnull(sl,0)-isnull(yrkl,0)+isnull(TCSL,0)-isnull(QXSL,0)) where bh=?", pubConn)
             cmd.Parameters.Add("@bh", OleDb.OleDbType.BigInt).Value = lngBh
             cmd.ExecuteNonQuery()
-            cmd = New OleDb.OleDbCommand("update tbwword set EXP='9' where sysbh=?", pubConn)
+            cmd = New OleDb.OleDbCommand("update tbwword set EXP='9', QRZT=?, QRGH=?, QRNAM=?, QRDAT=?, QRPIC=? where sysbh=?", pubConn)
+            cmd.Parameters.Add("@qrzt", OleDb.OleDbType.VarWChar).Value = "已关闭"
+            cmd.Parameters.Add("@qrgh", OleDb.OleDbType.VarWChar).Value = pubEmpNo
+            cmd.Parameters.Add("@qrnam", OleDb.OleDbType.VarWChar).Value = pubEmpNam
+            cmd.Parameters.Add("@qrdat", OleDb.OleDbType.VarWChar).Value = Format(Now, "yyyy-MM-dd HH:mm:ss")
+            cmd.Parameters.Add("@qrpic", OleDb.OleDbType.Boolean).Value = True
             cmd.Parameters.Add("@sysbh", OleDb.OleDbType.BigInt).Value = lngBh
             cmd.ExecuteNonQuery()
         Next
