@@ -43,18 +43,24 @@ Public Class ImportPrintTests
     <Fact>
     Public Sub ShowselSelectionRules()
         UseFreshDb()
-        Dim intNone, intAll, intInv As Integer
+        Dim intNone, intAll, intClick, intInv As Integer
         ' 全不选 then 确认 gives no rows; 全选 ticks all; 反选 inverts; 替代 when the lock allows it.
         ShowSel(Sub(f)
                     f.rbS2.PerformClick() : intNone = Ticked(f)
                     f.rbS1.PerformClick() : intAll = Ticked(f)
-                    f.dgvMain.Rows(0).Cells("CheckOk").Value = 0
+                    ' Space on a tick cell toggles it, as a click does.
+                    f.dgvMain.CurrentCell = f.dgvMain.Rows(0).Cells("CheckOk")
+                    For Each strOn As String In {"OnKeyDown", "OnKeyUp"}
+                        f.dgvMain.GetType.GetMethod(strOn, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f.dgvMain, {New KeyEventArgs(Keys.Space)})
+                    Next
+                    f.dgvMain.EndEdit()
+                    intClick = Ticked(f)
                     f.rbS3.PerformClick() : intInv = Ticked(f)
                     f.rbS2.PerformClick()
                     f.rb2.Checked = True
                     f.btnImp.PerformClick()
                 End Sub)
-        Assert.Equal({0, 2, 1}, {intNone, intAll, intInv})
+        Assert.Equal({0, 2, 1, 1}, {intNone, intAll, intClick, intInv})
         Assert.Equal(0, pubTempHash1.Count)
         Assert.Equal("F", pubStrTmp3)
         ' 取消选择 leaves both tables empty.

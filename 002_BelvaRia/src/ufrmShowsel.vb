@@ -122,7 +122,9 @@ Public Class ufrmShowsel
         ' With no configured columns there is nothing to select, and the grid stays empty.
         If strSelitem = "" Then Exit Sub
         ' Every row starts ticked because TmpCheck is 1 and the CheckOk column is bound to it,
-        ' which matches the default "all" option.
+        ' which matches the default "all" option. The column is Boolean, so that the grid draws
+        ' and toggles the tick (Mono's check box cell shows only Boolean values).
+        If DsMain.Tables("List") Is Nothing Then DsMain.Tables.Add("List").Columns.Add("TmpCheck", GetType(Boolean))
         strS = "select 1 TmpCheck," & strSelitem & " from " & vSour
         strS = strS & " where " & colWhe
         For i = 0 To cmbFind.Items.Count - 1
