@@ -413,7 +413,8 @@ CREATE TABLE employees (
 
 -- ---------------------------------------------------------------- import sources
 -- Purchase requests for outsourcing. An open request: XDSL (ordered) 0, JH (closed) 0, QRJG
--- (confirmed) 1.
+-- (confirmed) 1. The views add to XDSL the quantity of the saved order lines that came from the
+-- row (their JHBH is its SQDH or JHBH, their LPBH its LPBH).
 CREATE TABLE tbcgrequst (
     itemid bigserial PRIMARY KEY,
     sqdh   varchar(20),
@@ -434,10 +435,12 @@ CREATE TABLE tbcgrequst (
     memo   varchar(100),
     lh     bigint DEFAULT 0
 );
+CREATE VIEW vwwordered AS
+SELECT jhbh, lpbh, sum(sl) AS sl FROM tbwwordet GROUP BY jhbh, lpbh;
 CREATE VIEW vtbcgrequstW AS
-SELECT itemid, sqdh, sqrq, lpbh, lpmc, lpgg, cz, ys, pp, dw, khlh, isnull(jgfs, '') AS jgfs,
-       sl, xdsl, jh, qrjg, memo, lh
-FROM tbcgrequst;
+SELECT r.itemid, r.sqdh, r.sqrq, r.lpbh, r.lpmc, r.lpgg, r.cz, r.ys, r.pp, r.dw, r.khlh, isnull(r.jgfs, '') AS jgfs,
+       r.sl, isnull(r.xdsl, 0) + isnull(o.sl, 0) AS xdsl, r.jh, r.qrjg, r.memo, r.lh
+FROM tbcgrequst r LEFT JOIN vwwordered o ON o.jhbh = r.sqdh AND o.lpbh = r.lpbh;
 
 -- Outsourcing plan. Open: XDSL (ordered) < JHSL (planned) - CXSL (cancelled), MRP 0, SHJG
 -- (approved) 1. SL = what is left to order.
@@ -463,10 +466,12 @@ CREATE TABLE tbwwplan (
     lh     bigint DEFAULT 0
 );
 CREATE VIEW vtbwwpland AS
-SELECT itemid, jhbh, jhdat, lpbh, lpmc, lpgg, cz, ys, pp, dw, khlh, isnull(jgfs, '') AS jgfs,
-       jhsl, cxsl, xdsl, isnull(jhsl, 0) - isnull(cxsl, 0) - isnull(xdsl, 0) AS sl,
-       mrp, shjg, memo, lh
-FROM tbwwplan;
+SELECT itemid, jhbh, jhdat, lpbh, lpmc, lpgg, cz, ys, pp, dw, khlh, jgfs,
+       jhsl, cxsl, xdsl, isnull(jhsl, 0) - isnull(cxsl, 0) - xdsl AS sl, mrp, shjg, memo, lh
+FROM (SELECT p.itemid, p.jhbh, p.jhdat, p.lpbh, p.lpmc, p.lpgg, p.cz, p.ys, p.pp, p.dw, p.khlh,
+             isnull(p.jgfs, '') AS jgfs, p.jhsl, p.cxsl, isnull(p.xdsl, 0) + isnull(o.sl, 0) AS xdsl,
+             p.mrp, p.shjg, p.memo, p.lh
+      FROM tbwwplan p LEFT JOIN vwwordered o ON o.jhbh = p.jhbh AND o.lpbh = p.lpbh) pl;
 
 -- ---------------------------------------------------------------- configuration rows
 INSERT INTO tbsysuser (yhid, yhgh, yhnam, pwd, grpid, isusrtrt, isgrptrt, empid, istrant)
