@@ -151,12 +151,75 @@ Public Class ImportPrintTests
         frm.Dispose()
     End Sub
 
+    ''' <summary>What 引入 offers from source n (0 requests, 1 plan) as sorted "key:SL"; it imports nothing.</summary>
+    Private Function Offered(ByVal frm As ufrmwwOrder, ByVal n As Integer) As String
+        Dim lstRows As New List(Of String)
+        OnDialog(Of ufrmMore.ufrmChoose)(Sub(f)
+                                             f.lstItem.SelectedIndex = n
+                                             f.btnOK.PerformClick()
+                                         End Sub)
+        OnDialog(Of BelvaRia.ufrmShowsel)(Sub(f)
+                                              lstRows = f.dgvMain.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(1).Value) & ":" & CDbl(r.Cells("SL").Value)).ToList
+                                              f.btnCanc.PerformClick()
+                                          End Sub)
+        frm.btnImport.PerformClick()
+        lstRows.Sort()
+        Return String.Join(",", lstRows)
+    End Function
+
+    Private Sub DeleteLine(ByVal frm As ufrmwwOrder, ByVal strJhbh As String)
+        frm.dgvMain.CurrentCell = frm.dgvMain.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("JHBH").Value) = strJhbh).Cells("LPBH")
+        frm.btnDelnow0.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub OrderedRequestsAndPlanRowsLeaveTheImport()
+        UseFreshDb()
+        Dim frm As ufrmwwOrder = NewOrder(True)
+        Import(frm, 0, False, "R-002")
+        Import(frm, 1, False, "J-002")
+        Lines(frm).First(Function(r) CStr(r("JHBH")) = "J-002")("SL") = 30
+        frm.btnSave.PerformClick()
+        Assert.Equal("R-001:100", Offered(frm, 0))
+        Assert.Equal("J-001:150,J-002:40", Offered(frm, 1))
+        Lines(frm).First(Function(r) CStr(r("JHBH")) = "J-002")("SL") = 70
+        frm.btnSave.PerformClick()
+        Assert.Equal("J-001:150", Offered(frm, 1))
+        DeleteLine(frm, "R-002")
+        frm.btnSave.PerformClick()
+        Assert.Equal("R-001:100,R-002:50", Offered(frm, 0))
+        frm.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub TotalFollowsInsertedDeletedAndRepricedLines()
+        UseFreshDb()
+        Dim frm As ufrmwwOrder = NewOrder(True)
+        For Each strPrice As String In {"28.2", "51.2"}
+            frm.txtLPBH0.Text = "P-1001" : frm.txtLPMC0.Text = "齿轮轴" : frm.txtQGSL0.Text = "10" : frm.txtGJ0.Text = strPrice
+            frm.cmbDW0.Text = "PCS" : frm.cmbJGFS.SelectedIndex = 0
+            frm.btnUp0.PerformClick()
+        Next
+        Assert.Equal(794D, CDec(frm.txtXX.Text))
+        frm.btnSave.PerformClick()
+        Assert.Equal(794D, CDec(Scalar("select hj from tbwword where sysbh=" & frm.lbSysbh.Text)))
+        DeleteLine(frm, "")
+        Assert.Equal(512D, CDec(frm.txtXX.Text))
+        Assert.Equal("伍佰壹拾贰元整", frm.txtDX.Text)
+        Import(frm, 0, False, "R-001")               ' every line is repriced to 0
+        Assert.Equal(0D, CDec(frm.txtXX.Text))
+        frm.btnSave.PerformClick()
+        Assert.Equal(0D, CDec(Scalar("select hj from tbwword where sysbh=" & frm.lbSysbh.Text)))
+        frm.Dispose()
+    End Sub
+
     <Fact>
     Public Sub PrintShowsChosenLayoutWithHeaderFieldsAndLines()
         UseFreshDb()
         Scalar("update tbsystyp set val=N'华锐精密' where kind=N'公司名称'")
         Dim frm As ufrmwwOrder = NewOrder(True)
         Import(frm, 0, False)
+        Scalar("insert into tbwwordmat (bh, xc, lpbh, lpmc, sl) values (" & frm.lbSysbh.Text & ", 1, 'M-01', '圆钢', 5), (999, 1, 'M-99', '别单', 1)")
         frm.btnSave.PerformClick()
         Dim lstLines As New List(Of String)
         For Each n As Integer In {1, 3}
@@ -184,7 +247,7 @@ Public Class ImportPrintTests
             Else
                 Assert.Equal("repKhcgww3", frm.edtForm.PrintRepName)
                 Assert.Equal("加工材料清单", doc.Title)
-                Assert.Empty(doc.Rows)
+                Assert.Equal({"M-01"}, doc.Rows.Select(Function(r) r(doc.Columns.FindIndex(Function(c) c.ToUpper = "LPBH"))).ToArray)
             End If
         Next
         Assert.Empty(Messages)

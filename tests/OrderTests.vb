@@ -111,6 +111,7 @@ Public Class OrderTests
     <Fact>
     Public Sub DeleteAsksThenRemovesOrderAndLines()
         UseFreshDb() : Seed()
+        ExecSQL("insert into tbwwordmat (bh,lpbh) values (1,'M-01'),(2,'M-02')")
         Dim frm As ufrmwwOrder = OpenForm()
         DoubleClickRow(frm, 1)
         Answer = DialogResult.No
@@ -122,6 +123,7 @@ Public Class OrderTests
         Pump(200)
         Assert.Equal(0L, Scalar("select count(*) from tbwword where sysbh=1"))
         Assert.Equal(0L, Scalar("select count(*) from tbwwordet where bh=1"))
+        Assert.Equal("M-02", Scalar("select string_agg(lpbh,',') from tbwwordmat"))
         Assert.Equal(1, frm.dgvView.Rows.Count)
         Assert.Equal("", frm.lbSysbh.Text)
         frm.Dispose()

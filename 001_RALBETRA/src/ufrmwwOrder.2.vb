@@ -135,6 +135,7 @@ Partial Public Class ufrmwwOrder
         edtForm.Buildwhe = edtForm.Buildwhe & returnStr(WheChk.Trim = "", "", " and (" & WheChk & ")")
         edtForm.Buildord = CStr(myhashTab.Item("ORDERPX"))
         grdEdit1 = dgvMain : adtEdit1 = adtMX1 : selZD1 = "*"
+        adtEdit2 = adtMX2 : selZD2 = "*"
         grdEdit4 = dgv3 : adtEdit4 = adtMX3 : selZD4 = "*"
         picSign1 = picSH : picSign2 = picQR
         edtForm.prtdetTab1 = "D1" : edtForm.prtdetTab2 = "D1" : edtForm.prtdetTab3 = "D1"
