@@ -92,7 +92,7 @@ Partial Public Class ufrmwwOrder
             ' Clearing the part number fires its TextChanged handler, which resets every other
             ' input for the next line.
             insData0("D1") : txtLPBH0.Text = "" : txtLPBH0.Focus()
-            txtXX.Text = IIf(dgvMain.RowCount > 0, DsMain.Tables("D1").Compute("sum(JE)", ""), "0")
+            grdDoubleClick(Nothing, Nothing)   '金额合计
         End If
     End Sub
 

@@ -256,7 +256,7 @@ Partial Public Class ufrmwwOrder
                     thisrow("JE") = Format(CDbl(IIf(sysUtils.readValue(thisrow("DJ"), "") = "", "0", (thisrow("DJ")))) * CDbl(IIf(sysUtils.readValue(thisrow("SL"), "") = "", "0", (thisrow("SL")))), "0.0000")
                 End If
             Next
-            txtXX.Text = IIf(dgvMain.RowCount > 0, DsMain.Tables("D1").Compute("sum(JE)", ""), "0")
+            grdDoubleClick(Nothing, Nothing)   '金额合计
             Return ""
         Else
             sysUtils.pubStrTmp1 = CStr(2)

@@ -25,7 +25,7 @@ Partial Public Class ufrmwwOrder
     Private Sub btnDelnow0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelnow0.Click
         If dgvMain.CurrentRow IsNot Nothing Then '行肯定是选中状态的,且不是新行
             dgvMain.Rows.RemoveAt(dgvMain.CurrentRow.Index) '直接删除
-            txtXX.Text = IIf(dgvMain.RowCount > 0, DsMain.Tables("D1").Compute("sum(JE)", ""), "0")
+            grdDoubleClick(Nothing, Nothing)   '金额合计
             MsgBox(readValue("提示：点击[存储]按钮以后删除才会生效", ShowTyp))
         Else
             MsgBox(readValue("没有指定要删除的表格行", ShowTyp))
