@@ -466,12 +466,11 @@ CREATE TABLE tbwwplan (
     lh     bigint DEFAULT 0
 );
 CREATE VIEW vtbwwpland AS
-SELECT itemid, jhbh, jhdat, lpbh, lpmc, lpgg, cz, ys, pp, dw, khlh, jgfs,
-       jhsl, cxsl, xdsl, isnull(jhsl, 0) - isnull(cxsl, 0) - xdsl AS sl, mrp, shjg, memo, lh
-FROM (SELECT p.itemid, p.jhbh, p.jhdat, p.lpbh, p.lpmc, p.lpgg, p.cz, p.ys, p.pp, p.dw, p.khlh,
-             isnull(p.jgfs, '') AS jgfs, p.jhsl, p.cxsl, isnull(p.xdsl, 0) + isnull(o.sl, 0) AS xdsl,
-             p.mrp, p.shjg, p.memo, p.lh
-      FROM tbwwplan p LEFT JOIN vwwordered o ON o.jhbh = p.jhbh AND o.lpbh = p.lpbh) pl;
+SELECT p.itemid, p.jhbh, p.jhdat, p.lpbh, p.lpmc, p.lpgg, p.cz, p.ys, p.pp, p.dw, p.khlh, isnull(p.jgfs, '') AS jgfs,
+       p.jhsl, p.cxsl, isnull(p.xdsl, 0) + isnull(o.sl, 0) AS xdsl,
+       isnull(p.jhsl, 0) - isnull(p.cxsl, 0) - isnull(p.xdsl, 0) - isnull(o.sl, 0) AS sl,
+       p.mrp, p.shjg, p.memo, p.lh
+FROM tbwwplan p LEFT JOIN vwwordered o ON o.jhbh = p.jhbh AND o.lpbh = p.lpbh;
 
 -- ---------------------------------------------------------------- configuration rows
 INSERT INTO tbsysuser (yhid, yhgh, yhnam, pwd, grpid, isusrtrt, isgrptrt, empid, istrant)
