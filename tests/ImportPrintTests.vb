@@ -50,9 +50,8 @@ Public Class ImportPrintTests
                     f.rbS1.PerformClick() : intAll = Ticked(f)
                     ' Space on a tick cell toggles it, as a click does.
                     f.dgvMain.CurrentCell = f.dgvMain.Rows(0).Cells("CheckOk")
-                    For Each strOn As String In {"OnKeyDown", "OnKeyUp"}
-                        f.dgvMain.GetType.GetMethod(strOn, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f.dgvMain, {New KeyEventArgs(Keys.Space)})
-                    Next
+                    Raise(f.dgvMain, "OnKeyDown", New KeyEventArgs(Keys.Space))
+                    Raise(f.dgvMain, "OnKeyUp", New KeyEventArgs(Keys.Space))
                     f.dgvMain.EndEdit()
                     intClick = Ticked(f)
                     f.rbS3.PerformClick() : intInv = Ticked(f)
@@ -88,12 +87,17 @@ Public Class ImportPrintTests
         Return frm
     End Function
 
-    ''' <summary>引入 from source n (0 requests, 1 plan), ticking the rows whose first column is in strKeys ("" = all).</summary>
-    Private Sub Import(ByVal frm As ufrmwwOrder, ByVal n As Integer, ByVal blReplace As Boolean, Optional ByVal strKeys As String = "")
+    ''' <summary>The next choice dialog (print layout or import source) picks item n.</summary>
+    Private Sub ChooseNext(ByVal n As Integer)
         OnDialog(Of ufrmMore.ufrmChoose)(Sub(f)
                                              f.lstItem.SelectedIndex = n
                                              f.btnOK.PerformClick()
                                          End Sub)
+    End Sub
+
+    ''' <summary>引入 from source n (0 requests, 1 plan), ticking the rows whose first column is in strKeys ("" = all).</summary>
+    Private Sub Import(ByVal frm As ufrmwwOrder, ByVal n As Integer, ByVal blReplace As Boolean, Optional ByVal strKeys As String = "")
+        ChooseNext(n)
         OnDialog(Of BelvaRia.ufrmShowsel)(Sub(f)
                                               For Each r As DataGridViewRow In f.dgvMain.Rows
                                                   r.Cells("CheckOk").Value = If(strKeys = "" OrElse strKeys.Contains(CStr(r.Cells(1).Value)), 1, 0)
@@ -154,10 +158,7 @@ Public Class ImportPrintTests
     ''' <summary>What 引入 offers from source n (0 requests, 1 plan) as sorted "key:SL"; it imports nothing.</summary>
     Private Function Offered(ByVal frm As ufrmwwOrder, ByVal n As Integer) As String
         Dim lstRows As New List(Of String)
-        OnDialog(Of ufrmMore.ufrmChoose)(Sub(f)
-                                             f.lstItem.SelectedIndex = n
-                                             f.btnOK.PerformClick()
-                                         End Sub)
+        ChooseNext(n)
         OnDialog(Of BelvaRia.ufrmShowsel)(Sub(f)
                                               lstRows = f.dgvMain.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(1).Value) & ":" & CDbl(r.Cells("SL").Value)).ToList
                                               f.btnCanc.PerformClick()
@@ -223,10 +224,7 @@ Public Class ImportPrintTests
         frm.btnSave.PerformClick()
         Dim lstLines As New List(Of String)
         For Each n As Integer In {1, 3}
-            OnDialog(Of ufrmMore.ufrmChoose)(Sub(f)
-                                                 f.lstItem.SelectedIndex = n
-                                                 f.btnOK.PerformClick()
-                                             End Sub)
+            ChooseNext(n)
             OnDialog(Of PrintPreviewDialog)(Sub(d)
                                                 Pump(500)
                                                 lstLines = Report.ReportDocument.Last.Lines.ToList
