@@ -691,6 +691,7 @@ Partial Class ufrmwwOrder
         Me.txtMemo.BackColor = System.Drawing.Color.White
         Me.txtMemo.ForeColor = System.Drawing.SystemColors.ControlText
         Me.txtMemo.Location = New System.Drawing.Point(75, 82)
+        Me.txtMemo.Multiline = True
         Me.txtMemo.Name = "txtMemo"
         Me.txtMemo.Size = New System.Drawing.Size(929, 23)
         Me.txtMemo.TabIndex = 190
