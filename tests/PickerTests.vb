@@ -136,7 +136,11 @@ Public Class PickerTests
         UseFreshDb()
         Dim frm As ufrmwwOrder = NewOrder("S001")
         frm.txtLPBH0.Text = "P-1002" : frm.txtLPMC0.Text = "齿轮盖" : frm.cmbDW0.Text = "PCS" : frm.cmbJGFS.SelectedIndex = 2
-        frm.txtQGSL0.Text = "3" : frm.txtGJ0.Text = "1.234"
+        frm.txtGJ0.Text = "1.234" : frm.txtQGSL0.Text = "-"
+        Assert.Equal("0", frm.txtGE0.Text)
+        frm.btnUp0.PerformClick()
+        Assert.Equal("操作错误：零件图号、零件名称、单位、加工工序 是必填项！", Messages.Last)
+        frm.txtQGSL0.Text = "3"
         Assert.Equal("3.7", frm.txtGE0.Text)
         frm.btnUp0.PerformClick()
         frm.dgvMain.CurrentCell = frm.dgvMain.Rows(0).Cells("SL")
@@ -210,7 +214,9 @@ Public Class PickerTests
         Dim strFile As String = IO.Path.Combine(IO.Path.GetTempPath, "图纸A.txt")
         IO.File.WriteAllText(strFile, "drawing A")
         PickFile(strFile)
-        frm.btnT1.PerformClick()
+        Using fsOther As New IO.FileStream(strFile, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read)   ' open in another program
+            frm.btnT1.PerformClick()
+        End Using
         Assert.Equal({"图纸A.txt", "1"}, {frm.btnT1.Text, frm.btnT1.Tag.ToString})
         Assert.Equal("drawing A", Text.Encoding.UTF8.GetString(CType(Scalar("select files from tbwwfile where fileid=1"), Byte())))
         PickFile(strFile)
@@ -237,10 +243,11 @@ Public Class PickerTests
         frm.txtLPBH0.Text = "P-1001" : frm.txtLPMC0.Text = "齿轮轴" : frm.cmbDW0.Text = "PCS" : frm.cmbJGFS.SelectedIndex = 0 : frm.txtQGSL0.Text = "1"
         frm.btnUp0.PerformClick()
         frm.btnSave.PerformClick()
-        Dim clickT22 = Sub()
-                           frm.dgvMain.CurrentCell = frm.dgvMain.Rows(0).Cells("T22")
-                           Raise(frm.dgvMain, "OnCellClick", New DataGridViewCellEventArgs(frm.dgvMain.Columns("T22").Index, 0))
-                       End Sub
+        Dim clickCell = Sub(strCol As String)
+                            frm.dgvMain.CurrentCell = frm.dgvMain.Rows(0).Cells(strCol)
+                            Raise(frm.dgvMain, "OnCellClick", New DataGridViewCellEventArgs(frm.dgvMain.Columns(strCol).Index, 0))
+                        End Sub
+        Dim clickT22 = Sub() clickCell("T22")
         PickFile(strFile)
         clickT22()
         Assert.Equal({"drawB.txt", "1"}, {frm.dgvMain.Rows(0).Cells("T22").Value.ToString, frm.dgvMain.Rows(0).Cells("T12").Value.ToString})
@@ -250,6 +257,14 @@ Public Class PickerTests
         Dim datEnd As Date = Now.AddSeconds(5)
         Do While IO.File.ReadAllText(strLog) = "" And Now < datEnd : Pump(100) : Loop
         Assert.EndsWith("TempData/drawB.txt", IO.File.ReadAllText(strLog).Trim)
+        ' A file cleared elsewhere: the failed download is reported, with no success question after it.
+        PickFile(strFile)
+        clickCell("T21")
+        ExecSQL("delete from tbwwfile where fileid=2")
+        Dim intMsg As Integer = Messages.Count
+        clickCell("T21")
+        Assert.Equal("你想下载此文件?", Messages(intMsg))
+        Assert.Equal(intMsg + 2, Messages.Count)
         ' 下载? No, then 清除? Yes
         Answer = DialogResult.No
         Dim n As Integer = Messages.Count

@@ -257,7 +257,7 @@ Public Class ufrmsysFace_WW
             strSql = strSql & "WSEL,WJG,JB,HJ,DHCF) select top 1" & _
                 " 0" & strSysbh & "," & _
                 "1,1,0,'0',"
-            strSql = strSql & AddYh(pubEmpNo & "用户自定义" & Format(Date.Today, "yyyyMMddhhmmss"), 3) & "," & "'','','',1,1," & "N" & AddYh(strHit.Trim, 3) & "," & "N'',"
+            strSql = strSql & AddYh(pubEmpNo & "用户自定义" & Format(Now, "yyyyMMddHHmmss"), 3) & "," & "'','','',1,1," & "N" & AddYh(strHit.Trim, 3) & "," & "N'',"
             ' When intEmpid is 0, the stored SQL keeps the #@EMPID# token instead of a fixed id.
             strSql = strSql & "N'select @intOutput=count(ITEMID) from tbsyssmslog where EMPID=" + IIf(intEmpid = 0, "#@EMPID#", intEmpid.ToString.Trim) + " AND SMSBH=0" & strSysbh & "',0,"
             strSql = strSql & "1001,0,'T'  "

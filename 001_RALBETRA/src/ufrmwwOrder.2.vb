@@ -67,7 +67,7 @@ Partial Public Class ufrmwwOrder
         pubStrTmp3 = ""
         pubShareHash("prtp1") = readValue(getFieldValue("tbsystyp", "val", " where kind=N'公司名称'"), ShowTyp)
         pubShareHash("prtp2") = "TEL:" & readValue(getFieldValue("tbsystyp", "val", " where kind=N'公司电话'"), ShowTyp) & " FAX:" & readValue(getFieldValue("tbsystyp", "val", " where kind=N'公司传真'"), ShowTyp)
-        pubShareHash("prtp2") = IIf(pubShareHash("prtp2") = "", "未设置电话", pubShareHash("prtp2"))
+        pubShareHash("prtp2") = IIf(pubShareHash("prtp2") = "TEL: FAX:", "未设置电话", pubShareHash("prtp2"))
         pubShareHash("prtp3") = readValue(getFieldValue("tbsystyp", "val", " where kind=N'公司地址'"), ShowTyp)
         pubShareHash("prtp3") = IIf(pubShareHash("prtp3") = "", "未设置地址", pubShareHash("prtp3"))
         Return True

@@ -85,7 +85,7 @@ Partial Public Class ufrmwwOrder
 
     Private Sub btnUp0_Click(sender As Object, e As System.EventArgs) Handles btnUp0.Click
         If txtLPBH0.Text.Trim = "" Or cmbJGFS.Text.Trim = "" Or txtLPMC0.Text.Trim = "" Or txtQGSL0.Text.Trim = "" Or _
-            txtQGSL0.Text.Trim = "0" Or cmbDW0.Text.Trim = "" Then
+            txtQGSL0.Text.Trim = "0" Or cmbDW0.Text.Trim = "" Or Not IsNumeric(txtQGSL0.Text) Or Not IsNumeric(IIf(txtGJ0.Text.Trim = "", "0", txtGJ0.Text)) Then
             MsgBox(readValue("操作错误：零件图号、零件名称、单位、加工工序 是必填项！", ShowTyp), , readValue("提示", ShowTyp))
             Exit Sub
         Else

@@ -103,7 +103,7 @@ Partial Public Class ufrmwwOrder
                 txtCZ0.Text = thisdgvr.Cells("材质").Value.ToString.Trim
                 txtPP.Text = thisdgvr.Cells("品牌").Value.ToString.Trim
                 txtXH.Text = thisdgvr.Cells("型号").Value.ToString.Trim
-                cmbDW0.Items.Add(thisdgvr.Cells("单位1").Value.ToString.Trim)
+                If Not cmbDW0.Items.Contains(thisdgvr.Cells("单位1").Value.ToString.Trim) Then cmbDW0.Items.Add(thisdgvr.Cells("单位1").Value.ToString.Trim)
                 cmbTyprat0.Items.Add("1")
                 lbph0.Text = thisdgvr.Cells("sysbh").Value.ToString.Trim
                 stockNum = "0"
@@ -116,7 +116,7 @@ Partial Public Class ufrmwwOrder
             '只有一条时，直接传出库存数（如上，只不过这儿不判断）
             thissql = ("select 料品編號 料品编号,料品名稱 料品名称,產品類型 产品类型,isnull(ZUNIT1,'') 单位1,cast(isnull(ZUITTR1,1) as varchar) A1,LPGG 材质,WX2 样式,體積單位 品牌,LPXH 型号,WXSIZE 尺寸,PERCENTS 颜色,sysbh" _
                           & " from products " _
-                          & IIf(thisKind0 = "", "where (1=1)", "where ((料品編號 like N" & sysUtils.FormatLike(strBH.Trim, 3) & ") or (isnull(EASYCODE,'') like N" & sysUtils.FormatLike(strBH.Trim, 3) & ") or (料品名稱 like N" & sysUtils.FormatLike(strBH.Trim, 3) & "))"))
+                          & IIf(thisKind0 = "", "where (1=1)", "where ((料品編號 like N" & sysUtils.FormatLike(strBH.Trim, 3) & ") or (isnull(EASYCODE,'') like N" & sysUtils.FormatLike(strBH.Trim, 3) & ") or (料品名稱 like N" & sysUtils.FormatLike(strBH.Trim, 3) & ") or (產品類型 like N" & sysUtils.FormatLike(strBH.Trim, 3) & "))"))
             sysUtils.ExecSQL(thissql, True, sysUtils.pubRead1)
             Do While sysUtils.pubRead1.Read
                 txtLPBH0.Text = sysUtils.readValue(sysUtils.pubRead1.GetValue(0), "").Trim
@@ -126,7 +126,7 @@ Partial Public Class ufrmwwOrder
                 txtPP.Text = sysUtils.readValue(sysUtils.pubRead1.GetValue(7), "").Trim
                 txtXH.Text = sysUtils.readValue(sysUtils.pubRead1.GetValue(8), "").Trim
                 lbph0.Text = sysUtils.readValue(sysUtils.pubRead1.GetValue(11), "").Trim
-                cmbDW0.Items.Add(sysUtils.readValue(sysUtils.pubRead1.GetValue(3), "").Trim)
+                If Not cmbDW0.Items.Contains(sysUtils.readValue(sysUtils.pubRead1.GetValue(3), "").Trim) Then cmbDW0.Items.Add(sysUtils.readValue(sysUtils.pubRead1.GetValue(3), "").Trim)
                 cmbTyprat0.Items.Add(sysUtils.readValue(sysUtils.pubRead1.GetValue(4), "").Trim)
                 stockNum = "0"
                 txtGJ0.Text = IIf(stockNum.Trim = "", "0", stockNum.Trim)
@@ -154,6 +154,7 @@ Partial Public Class ufrmwwOrder
             '金额合计
             txtXX.Text = CStr(DsMain.Tables("D1").Compute("sum(JE)", ""))
         Catch ex As Exception
+            MsgBox(sysUtils.readValue(ex.Message, sysUtils.ShowTyp))
             dgvMain.CancelEdit()
         End Try
     End Sub

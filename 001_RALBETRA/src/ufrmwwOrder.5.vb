@@ -148,8 +148,8 @@ Partial Public Class ufrmwwOrder
     End Sub
 
     Private Sub txtSLTextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtGJ0.TextChanged, txtQGSL0.TextChanged
-        ' If either box is empty, the amount shows 0.
-        If txtQGSL0.Text = "" Or txtGJ0.Text = "" Then
+        ' If either box is empty or not yet a number (a lone sign or point), the amount shows 0.
+        If Not IsNumeric(txtQGSL0.Text) Or Not IsNumeric(txtGJ0.Text) Then
             txtGE0.Text = "0"
         Else
             ' Amount is quantity times price rounded to 2 places, for example 3 × 1.234 = 3.702,
@@ -170,7 +170,7 @@ Partial Public Class ufrmwwOrder
 
         Dim streamInfo As System.IO.FileStream
         Dim arrFile() As Byte
-        streamInfo = New System.IO.FileStream(strFile, System.IO.FileMode.Open)
+        streamInfo = New System.IO.FileStream(strFile, System.IO.FileMode.Open, System.IO.FileAccess.Read, System.IO.FileShare.ReadWrite)
         ' The array is sized to exactly Length bytes. A zero-byte file gives ReDim(-1), an empty
         ' array. CInt throws OverflowException for files over Integer.MaxValue bytes.
         ReDim arrFile(CInt(streamInfo.Length - 1))
@@ -250,8 +250,8 @@ Partial Public Class ufrmwwOrder
 
     Private Sub dgvMain_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvMain.CellClick
         Dim strT, strFile, strFileID, strFileName, strQueryf, strName, strSYSBH As String
-        ' Only button columns carry file actions; clicks on other cells are ignored.
-        If (CType(sender, System.Windows.Forms.DataGridView)).Columns(e.ColumnIndex).CellType.Name <> "DataGridViewButtonCell" Then Exit Sub
+        ' Only button columns carry file actions; clicks on headers and other cells are ignored.
+        If e.ColumnIndex < 0 OrElse e.RowIndex < 0 OrElse (CType(sender, System.Windows.Forms.DataGridView)).Columns(e.ColumnIndex).CellType.Name <> "DataGridViewButtonCell" Then Exit Sub
         If CType(sender, System.Windows.Forms.DataGridView).CurrentRow Is Nothing Then Exit Sub
 
         strSYSBH = "" : strName = "" : strQueryf = ""
@@ -335,6 +335,7 @@ Partial Public Class ufrmwwOrder
                     saveFileout(strFile, "TBWWFILE", "files", "FileID", strSYSBH.Trim)
                 Catch ex As Exception
                     MsgBox(ex.Message)
+                    Exit Sub
                 Finally
                     ' closeAll restores the cursor whether or not the save threw.
                     closeAll(Me)
