@@ -12,13 +12,15 @@ fi
 [ -d /etc/postgresql/15/main ] || pg_createcluster 15 main
 mkdir -p /etc/postgresql/15/main/conf.d
 echo "listen_addresses = '127.0.0.1'" > /etc/postgresql/15/main/conf.d/listen.conf
+ready() { for i in $(seq 1 "$1"); do su postgres -c "cd / && PGCONNECT_TIMEOUT=3 psql -qAtc 'select 1'" >/dev/null 2>&1 && return; sleep 1; done; false; }
 if ! pg_ctlcluster 15 main status >/dev/null 2>&1; then
   pg_ctlcluster 15 main start
 fi
-for i in $(seq 1 30); do
-  su postgres -c "cd / && psql -qAtc 'select 1'" >/dev/null 2>&1 && break
-  sleep 1
-done
+if ! ready 15; then   # a server that is said to run but refuses connections: start it afresh
+  pg_ctlcluster 15 main stop -m immediate || true
+  pg_ctlcluster 15 main start
+  ready 30 || { pg_ctlcluster 15 main status; tail -n 20 /var/log/postgresql/postgresql-15-main.log; exit 1; }
+fi
 if [ "$(su postgres -c "cd / && psql -qAtc \"select 1 from pg_roles where rolname='ralbetra'\"")" != "1" ]; then
   su postgres -c "cd / && psql -q -c \"create role ralbetra login createdb password 'ralbetra'\""
 fi
