@@ -18,7 +18,7 @@ if ! pg_ctlcluster 15 main status >/dev/null 2>&1; then
 fi
 if ! ready 15; then   # a server that is said to run but refuses connections: start it afresh
   pg_ctlcluster 15 main stop -m immediate || true
-  pg_ctlcluster 15 main start
+  pg_ctlcluster 15 main start || true
   ready 30 || { pg_ctlcluster 15 main status; tail -n 20 /var/log/postgresql/postgresql-15-main.log; exit 1; }
 fi
 if [ "$(su postgres -c "cd / && psql -qAtc \"select 1 from pg_roles where rolname='ralbetra'\"")" != "1" ]; then
