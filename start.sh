@@ -7,8 +7,8 @@ cd "$(dirname "$0")"
 command -v mono >/dev/null && command -v xvfb-run >/dev/null && command -v openbox >/dev/null && [ -d /usr/share/fonts/truetype/wqy ] || {
   apt-get update && DEBIAN_FRONTEND=noninteractive apt-get install -y mono-complete xvfb xauth openbox fonts-wqy-zenhei; } >/dev/null
 bash stubs/Report/printer.sh || exit 1
-bash stubs/postgres.sh ralbetra 001_RALBETRA/db/ralbetra.sql
-exe=001_RALBETRA/src/bin/Release/net48/RALBETRA.exe
+bash stubs/postgres.sh ralbetra RALBETRA/db/ralbetra.sql
+exe=RALBETRA/src/bin/Release/net48/RALBETRA.exe
 dotnet build RALBETRA.sln -c Release -nologo -v q -clp:ErrorsOnly
 # a window manager when none runs (it exits at once when one does), so that Form.ActiveForm works
 openbox >/dev/null 2>&1 &

@@ -29,7 +29,7 @@ Public Module TestEnv
         Messages.Clear() : pending.Clear() : Answer = DialogResult.Yes
         If pubConn IsNot Nothing Then pubConn.Close()
         Psql("-c", "drop schema if exists public cascade; drop schema if exists dbo cascade; create schema public;")
-        Psql("-f", IO.Path.Combine(RepoDir, "001_RALBETRA/db/ralbetra.sql"))
+        Psql("-f", IO.Path.Combine(RepoDir, "RALBETRA/db/ralbetra.sql"))
         Psql("-f", IO.Path.Combine(RepoDir, "tests/testdata.sql"))
         pubConn = New OleDbConnection("Provider=SQLOLEDB;Data Source=127.0.0.1;Initial Catalog=" & DbName & ";User ID=ralbetra;Password=ralbetra")
         pubConn.Open()

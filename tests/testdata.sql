@@ -1,4 +1,4 @@
--- Sample data for tests and trial runs; load after 001_RALBETRA/db/ralbetra.sql.
+-- Sample data for tests and trial runs; load after RALBETRA/db/ralbetra.sql.
 -- Suppliers (all pass the picker's (BLJG=0) and (DB=3)).
 INSERT INTO suppliers (供商編號, 供商簡稱, 電話, 傳真, 聯絡人, 公司地址, 幣別, 稅率, bljg, db) VALUES
     ('S001', '华达五金', '0755-81234567', '0755-81234568', '陈先生', '深圳市宝安区福永街道1号', 'RMB', 13, 0, 3),
