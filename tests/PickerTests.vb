@@ -179,7 +179,7 @@ Public Class PickerTests
                 f.btnSave.PerformClick()
                 f.btnClose.PerformClick()
             End Sub)))
-        frm.Button372.PerformClick()
+        frm.btnJGFS.PerformClick()
         Assert.Equal({"车床", "铣床", "电镀", "喷涂"}, vals)
         Assert.True(blHidden)
         Assert.Equal({"[加工工序]不能为空", "是否删除[喷涂]?"}, Messages)

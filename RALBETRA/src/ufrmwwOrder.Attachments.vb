@@ -79,7 +79,7 @@ Partial Public Class ufrmwwOrder
         cmbCGLB.SelectedIndex = cmbCGLB.Items.IndexOf(strCombo)
     End Sub
 
-    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button372.Click
+    Private Sub btnJGFS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnJGFS.Click
         Dim strCombo As String
         Dim frmP As ufrmType
         strCombo = cmbJGFS.Text.Trim
@@ -105,7 +105,7 @@ Partial Public Class ufrmwwOrder
         Next i
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button371.Click
+    Private Sub btnDW_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDW.Click
         Dim strCombo As String
         Dim frmP As ufrmType
         strCombo = cmbDW0.Text.Trim
@@ -122,7 +122,7 @@ Partial Public Class ufrmwwOrder
         cmbDW0.SelectedIndex = cmbDW0.Items.IndexOf(strCombo)
     End Sub
 
-    Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
+    Private Sub btnKind_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnKind.Click
         Dim strCombo As String
         Dim frmP As ufrmType
         strCombo = cmbKind.Text.Trim

@@ -77,9 +77,9 @@ Partial Class ufrmwwOrder
         Me.txtSHNAM = New System.Windows.Forms.TextBox()
         Me.Label22 = New System.Windows.Forms.Label()
         Me.Label26 = New System.Windows.Forms.Label()
-        Me.TextBox38 = New System.Windows.Forms.TextBox()
-        Me.TextBox36 = New System.Windows.Forms.TextBox()
-        Me.TextBox37 = New System.Windows.Forms.TextBox()
+        Me.txtCRTGH = New System.Windows.Forms.TextBox()
+        Me.txtCRTDAT = New System.Windows.Forms.TextBox()
+        Me.txtCRTNAM = New System.Windows.Forms.TextBox()
         Me.Label37 = New System.Windows.Forms.Label()
         Me.txtQRZT = New System.Windows.Forms.TextBox()
         Me.picSH = New System.Windows.Forms.PictureBox()
@@ -95,12 +95,12 @@ Partial Class ufrmwwOrder
         Me.btnT3 = New System.Windows.Forms.Button()
         Me.btnT2 = New System.Windows.Forms.Button()
         Me.btnT1 = New System.Windows.Forms.Button()
-        Me.Button9 = New System.Windows.Forms.Button()
+        Me.btnKind = New System.Windows.Forms.Button()
         Me.cmbKind = New System.Windows.Forms.ComboBox()
         Me.btnDelnow0 = New System.Windows.Forms.Button()
         Me.btnUp0 = New System.Windows.Forms.Button()
-        Me.Button372 = New System.Windows.Forms.Button()
-        Me.Button371 = New System.Windows.Forms.Button()
+        Me.btnJGFS = New System.Windows.Forms.Button()
+        Me.btnDW = New System.Windows.Forms.Button()
         Me.Label49 = New System.Windows.Forms.Label()
         Me.txtXH = New System.Windows.Forms.TextBox()
         Me.Label46 = New System.Windows.Forms.Label()
@@ -213,9 +213,9 @@ Partial Class ufrmwwOrder
         Me.pnlDetbottom.Controls.Add(Me.txtSHNAM)
         Me.pnlDetbottom.Controls.Add(Me.Label22)
         Me.pnlDetbottom.Controls.Add(Me.Label26)
-        Me.pnlDetbottom.Controls.Add(Me.TextBox38)
-        Me.pnlDetbottom.Controls.Add(Me.TextBox36)
-        Me.pnlDetbottom.Controls.Add(Me.TextBox37)
+        Me.pnlDetbottom.Controls.Add(Me.txtCRTGH)
+        Me.pnlDetbottom.Controls.Add(Me.txtCRTDAT)
+        Me.pnlDetbottom.Controls.Add(Me.txtCRTNAM)
         Me.pnlDetbottom.Controls.Add(Me.Label37)
         Me.pnlDetbottom.Controls.Add(Me.txtQRZT)
         Me.pnlDetbottom.Controls.Add(Me.picSH)
@@ -1011,47 +1011,47 @@ Partial Class ufrmwwOrder
         Me.Label26.TabIndex = 241
         Me.Label26.Text = "创建用户:"
         '
-        'TextBox38
+        'txtCRTGH
         '
-        Me.TextBox38.BackColor = System.Drawing.Color.White
-        Me.TextBox38.BorderStyle = System.Windows.Forms.BorderStyle.None
-        Me.TextBox38.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.TextBox38.Location = New System.Drawing.Point(74, 10)
-        Me.TextBox38.Name = "TextBox38"
-        Me.TextBox38.ReadOnly = True
-        Me.TextBox38.Size = New System.Drawing.Size(60, 16)
-        Me.TextBox38.TabIndex = 240
-        Me.TextBox38.TabStop = False
-        Me.TextBox38.Tag = "CRTGH"
-        Me.TextBox38.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.txtCRTGH.BackColor = System.Drawing.Color.White
+        Me.txtCRTGH.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.txtCRTGH.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.txtCRTGH.Location = New System.Drawing.Point(74, 10)
+        Me.txtCRTGH.Name = "txtCRTGH"
+        Me.txtCRTGH.ReadOnly = True
+        Me.txtCRTGH.Size = New System.Drawing.Size(60, 16)
+        Me.txtCRTGH.TabIndex = 240
+        Me.txtCRTGH.TabStop = False
+        Me.txtCRTGH.Tag = "CRTGH"
+        Me.txtCRTGH.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
-        'TextBox36
+        'txtCRTDAT
         '
-        Me.TextBox36.BackColor = System.Drawing.Color.White
-        Me.TextBox36.BorderStyle = System.Windows.Forms.BorderStyle.None
-        Me.TextBox36.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.TextBox36.Location = New System.Drawing.Point(74, 30)
-        Me.TextBox36.Name = "TextBox36"
-        Me.TextBox36.ReadOnly = True
-        Me.TextBox36.Size = New System.Drawing.Size(137, 16)
-        Me.TextBox36.TabIndex = 239
-        Me.TextBox36.TabStop = False
-        Me.TextBox36.Tag = "CRTDAT"
-        Me.TextBox36.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.txtCRTDAT.BackColor = System.Drawing.Color.White
+        Me.txtCRTDAT.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.txtCRTDAT.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.txtCRTDAT.Location = New System.Drawing.Point(74, 30)
+        Me.txtCRTDAT.Name = "txtCRTDAT"
+        Me.txtCRTDAT.ReadOnly = True
+        Me.txtCRTDAT.Size = New System.Drawing.Size(137, 16)
+        Me.txtCRTDAT.TabIndex = 239
+        Me.txtCRTDAT.TabStop = False
+        Me.txtCRTDAT.Tag = "CRTDAT"
+        Me.txtCRTDAT.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
-        'TextBox37
+        'txtCRTNAM
         '
-        Me.TextBox37.BackColor = System.Drawing.Color.White
-        Me.TextBox37.BorderStyle = System.Windows.Forms.BorderStyle.None
-        Me.TextBox37.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.TextBox37.Location = New System.Drawing.Point(140, 10)
-        Me.TextBox37.Name = "TextBox37"
-        Me.TextBox37.ReadOnly = True
-        Me.TextBox37.Size = New System.Drawing.Size(72, 16)
-        Me.TextBox37.TabIndex = 238
-        Me.TextBox37.TabStop = False
-        Me.TextBox37.Tag = "CRTNAM"
-        Me.TextBox37.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.txtCRTNAM.BackColor = System.Drawing.Color.White
+        Me.txtCRTNAM.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.txtCRTNAM.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.txtCRTNAM.Location = New System.Drawing.Point(140, 10)
+        Me.txtCRTNAM.Name = "txtCRTNAM"
+        Me.txtCRTNAM.ReadOnly = True
+        Me.txtCRTNAM.Size = New System.Drawing.Size(72, 16)
+        Me.txtCRTNAM.TabIndex = 238
+        Me.txtCRTNAM.TabStop = False
+        Me.txtCRTNAM.Tag = "CRTNAM"
+        Me.txtCRTNAM.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
         'Label37
         '
@@ -1124,12 +1124,12 @@ Partial Class ufrmwwOrder
         Me.Panel1.Controls.Add(Me.btnT3)
         Me.Panel1.Controls.Add(Me.btnT2)
         Me.Panel1.Controls.Add(Me.btnT1)
-        Me.Panel1.Controls.Add(Me.Button9)
+        Me.Panel1.Controls.Add(Me.btnKind)
         Me.Panel1.Controls.Add(Me.cmbKind)
         Me.Panel1.Controls.Add(Me.btnDelnow0)
         Me.Panel1.Controls.Add(Me.btnUp0)
-        Me.Panel1.Controls.Add(Me.Button372)
-        Me.Panel1.Controls.Add(Me.Button371)
+        Me.Panel1.Controls.Add(Me.btnJGFS)
+        Me.Panel1.Controls.Add(Me.btnDW)
         Me.Panel1.Controls.Add(Me.Label49)
         Me.Panel1.Controls.Add(Me.txtXH)
         Me.Panel1.Controls.Add(Me.Label46)
@@ -1243,15 +1243,15 @@ Partial Class ufrmwwOrder
         Me.btnT1.Text = "上传文件"
         Me.btnT1.UseVisualStyleBackColor = True
         '
-        'Button9
+        'btnKind
         '
-        Me.Button9.Font = New System.Drawing.Font("宋体", 9.0!)
-        Me.Button9.Location = New System.Drawing.Point(669, 77)
-        Me.Button9.Name = "Button9"
-        Me.Button9.Size = New System.Drawing.Size(65, 23)
-        Me.Button9.TabIndex = 287
-        Me.Button9.Text = "种类设置"
-        Me.Button9.UseVisualStyleBackColor = True
+        Me.btnKind.Font = New System.Drawing.Font("宋体", 9.0!)
+        Me.btnKind.Location = New System.Drawing.Point(669, 77)
+        Me.btnKind.Name = "btnKind"
+        Me.btnKind.Size = New System.Drawing.Size(65, 23)
+        Me.btnKind.TabIndex = 287
+        Me.btnKind.Text = "种类设置"
+        Me.btnKind.UseVisualStyleBackColor = True
         '
         'cmbKind
         '
@@ -1286,25 +1286,25 @@ Partial Class ufrmwwOrder
         Me.btnUp0.Text = "插入行"
         Me.btnUp0.UseVisualStyleBackColor = True
         '
-        'Button372
+        'btnJGFS
         '
-        Me.Button372.Font = New System.Drawing.Font("宋体", 9.0!)
-        Me.Button372.Location = New System.Drawing.Point(486, 53)
-        Me.Button372.Name = "Button372"
-        Me.Button372.Size = New System.Drawing.Size(70, 23)
-        Me.Button372.TabIndex = 285
-        Me.Button372.Text = "工序设置"
-        Me.Button372.UseVisualStyleBackColor = True
+        Me.btnJGFS.Font = New System.Drawing.Font("宋体", 9.0!)
+        Me.btnJGFS.Location = New System.Drawing.Point(486, 53)
+        Me.btnJGFS.Name = "btnJGFS"
+        Me.btnJGFS.Size = New System.Drawing.Size(70, 23)
+        Me.btnJGFS.TabIndex = 285
+        Me.btnJGFS.Text = "工序设置"
+        Me.btnJGFS.UseVisualStyleBackColor = True
         '
-        'Button371
+        'btnDW
         '
-        Me.Button371.Font = New System.Drawing.Font("宋体", 9.0!)
-        Me.Button371.Location = New System.Drawing.Point(168, 53)
-        Me.Button371.Name = "Button371"
-        Me.Button371.Size = New System.Drawing.Size(66, 23)
-        Me.Button371.TabIndex = 284
-        Me.Button371.Text = "单位设置"
-        Me.Button371.UseVisualStyleBackColor = True
+        Me.btnDW.Font = New System.Drawing.Font("宋体", 9.0!)
+        Me.btnDW.Location = New System.Drawing.Point(168, 53)
+        Me.btnDW.Name = "btnDW"
+        Me.btnDW.Size = New System.Drawing.Size(66, 23)
+        Me.btnDW.TabIndex = 284
+        Me.btnDW.Text = "单位设置"
+        Me.btnDW.UseVisualStyleBackColor = True
         '
         'Label49
         '

@@ -16,11 +16,11 @@ Partial Public Class ufrmwwOrder
         txtDX.Text = "零"
         txtKHHM.Text = "0"
 
-        TextBox38.Text = pubEmpNo
-        TextBox37.Text = pubEmpNam
+        txtCRTGH.Text = pubEmpNo
+        txtCRTNAM.Text = pubEmpNam
         txtCGRQ.Text = Format(Date.Today, "yyyy-MM-dd")
 
-        TextBox36.Text = Format(Date.Today, "yyyy-MM-dd") & " " & TimeOfDay.ToLongTimeString.Trim
+        txtCRTDAT.Text = Format(Date.Today, "yyyy-MM-dd") & " " & TimeOfDay.ToLongTimeString.Trim
         txtSHZT.Text = CStr(myhashTab.Item("HJ1_KSZT"))
         txtQRZT.Text = CStr(myhashTab.Item("HJ2_KSZT"))
         txtMemo.Text = "1.所订产品须经本公司品保单位承认且符合RoHS标准方可进料，若未经承认或不符合Rohs标准,本公司将一概不予接受并追究厂商相应赔偿责任。"
@@ -193,9 +193,9 @@ Partial Public Class ufrmwwOrder
         tbMain.Item("KHHM") = txtKHHM.Text.Trim
 
         tbMain.Item("CGLB") = cmbCGLB.Text.Trim
-        tbMain.Item("CRTGH") = TextBox38.Text.Trim
-        tbMain.Item("CRTNAM") = TextBox37.Text.Trim
-        tbMain.Item("CRTDAT") = TextBox36.Text.Trim
+        tbMain.Item("CRTGH") = txtCRTGH.Text.Trim
+        tbMain.Item("CRTNAM") = txtCRTNAM.Text.Trim
+        tbMain.Item("CRTDAT") = txtCRTDAT.Text.Trim
         tbMain.Item("SHGH") = txtSHGH.Text.Trim
         tbMain.Item("SHNAM") = txtSHNAM.Text.Trim
         tbMain.Item("SHDAT") = txtSHDAT.Text.Trim

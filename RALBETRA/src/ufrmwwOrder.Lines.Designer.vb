@@ -26,9 +26,9 @@ Partial Class ufrmwwOrder
     Friend WithEvents txtSHNAM As System.Windows.Forms.TextBox
     Friend WithEvents Label22 As System.Windows.Forms.Label
     Friend WithEvents Label26 As System.Windows.Forms.Label
-    Friend WithEvents TextBox38 As System.Windows.Forms.TextBox
-    Friend WithEvents TextBox36 As System.Windows.Forms.TextBox
-    Friend WithEvents TextBox37 As System.Windows.Forms.TextBox
+    Friend WithEvents txtCRTGH As System.Windows.Forms.TextBox
+    Friend WithEvents txtCRTDAT As System.Windows.Forms.TextBox
+    Friend WithEvents txtCRTNAM As System.Windows.Forms.TextBox
     Friend WithEvents Label37 As System.Windows.Forms.Label
     Friend WithEvents txtQRZT As System.Windows.Forms.TextBox
     Friend WithEvents picSH As System.Windows.Forms.PictureBox
@@ -63,12 +63,12 @@ Partial Class ufrmwwOrder
     Friend WithEvents Label46 As System.Windows.Forms.Label
     Friend WithEvents Label49 As System.Windows.Forms.Label
     Friend WithEvents txtXH As System.Windows.Forms.TextBox
-    Friend WithEvents Button372 As System.Windows.Forms.Button
-    Friend WithEvents Button371 As System.Windows.Forms.Button
+    Friend WithEvents btnJGFS As System.Windows.Forms.Button
+    Friend WithEvents btnDW As System.Windows.Forms.Button
     Friend WithEvents Label45 As System.Windows.Forms.Label
     Friend WithEvents Label43 As System.Windows.Forms.Label
     Friend WithEvents Label44 As System.Windows.Forms.Label
-    Friend WithEvents Button9 As System.Windows.Forms.Button
+    Friend WithEvents btnKind As System.Windows.Forms.Button
     Friend WithEvents cmbKind As System.Windows.Forms.ComboBox
     Friend WithEvents btnT8 As System.Windows.Forms.Button
     Friend WithEvents btnT7 As System.Windows.Forms.Button
