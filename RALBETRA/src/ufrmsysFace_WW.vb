@@ -136,7 +136,7 @@ Public Class ufrmsysFace_WW
         Else
             ' The count is stored before the window is assigned, so the first read of mySmsTask
             ' builds its title from it.
-            mySmsCount = PubStrTmp3
+            mySmsCount = pubStrTmp3
             mySmsTask = New ufrmHint
         End If
     End Sub
@@ -191,7 +191,7 @@ Public Class ufrmsysFace_WW
         End Try
     End Sub
 
-    Private Sub btn_1LRF_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_1LRF.Click
+    Private Sub btn_1LRF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_1LRF.Click
         Me.pnlClient.Focus()
         If MessageBox.Show(readValue("启动" & "升级程序需要先关闭本程序,是否继续?", ShowTyp), readValue("提醒", ShowTyp), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.No Then
             Exit Sub
@@ -202,7 +202,7 @@ Public Class ufrmsysFace_WW
         Application.Exit()
     End Sub
 
-    Private Sub btn_1JC_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_1JC.Click
+    Private Sub btn_1JC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_1JC.Click
         Me.pnlClient.Focus()
         ShellOpen("http://downloads.example/demo/tutorial.zip")
     End Sub
@@ -284,7 +284,7 @@ Public Class ufrmsysFace_WW
             strPar.Value = "" '+必须先给VALUE属性赋初值后才可以使用
             exeProc("spSMS", False, sysbhPar, empidPar, strPar)
             pubStrTmp3 = readValue(getFieldValue("tbsyssmslog", "count(itemid)", "where (isnull(isxtold,0)=0) and (isnull(issjold,0)=0) and (empid=0" & pubEmpId & ") and (dat=convert(varchar,getdate(),23)) and isnull(hj,0)=0 "), "")
-            If CDbl(IIf(PubStrTmp3 = "", "0", PubStrTmp3)) <= 0 Then
+            If CDbl(IIf(pubStrTmp3 = "", "0", pubStrTmp3)) <= 0 Then
                 Return False
             End If
             If frmAccept IsNot Nothing Then
@@ -295,12 +295,12 @@ Public Class ufrmsysFace_WW
                     CType(frmAccept, ufrmsysFace_WW).mySmsTask = New ufrmHint
                 Else
                     CType(frmAccept, ufrmsysFace_WW).mySmsCount = pubStrTmp3
-                    PubStrTmp3 = readValue(getFieldValue("tbsyssmslog", "itemid", _
+                    pubStrTmp3 = readValue(getFieldValue("tbsyssmslog", "itemid", _
                                                          "where smsbh=0" & strSysbh & _
                                                          " and (isnull(isxtold,0)=0) and (isnull(issjold,0)=0) and (empid=0" & pubEmpId & ") and (dat=convert(varchar,getdate(),23)) and isnull(hj,0)=0 " & _
                                                          "order by itemid,jb"), "")
                     ' -1 is used when no log item matches.
-                    CType(frmAccept, ufrmsysFace_WW).mySmsTask.myItemid = CLng(IIf(PubStrTmp3 = "", "-1", PubStrTmp3))
+                    CType(frmAccept, ufrmsysFace_WW).mySmsTask.myItemid = CLng(IIf(pubStrTmp3 = "", "-1", pubStrTmp3))
                 End If
 
                 Return True
@@ -317,7 +317,7 @@ Public Class ufrmsysFace_WW
         MsgBox(readValue("本功能仅适用于网络版", ShowTyp))
     End Sub
 
-    Private Sub ufrmsysFace_YS_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub ufrmsysFace_WW_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' After this, ShowHint returns False because there is no screen to update.
         frmAccept = Nothing
     End Sub

@@ -147,7 +147,7 @@ Partial Public Class ufrmwwOrder
         cmbKind.Focus()
     End Sub
 
-    Private Sub txtSLTextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtGJ0.TextChanged, txtQGSL0.TextChanged
+    Private Sub txt_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtGJ0.TextChanged, txtQGSL0.TextChanged
         ' If either box is empty or not yet a number (a lone sign or point), the amount shows 0.
         If Not IsNumeric(txtQGSL0.Text) Or Not IsNumeric(txtGJ0.Text) Then
             txtGE0.Text = "0"

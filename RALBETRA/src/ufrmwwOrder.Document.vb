@@ -80,7 +80,7 @@ Partial Public Class ufrmwwOrder
         getFieldValues("tbsystyp", "val", "where kind=N'零件种类'", True, pubTempHash2, cmbKind)
     End Sub
 
-    Private Sub ufrmOrder_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+    Private Sub ufrmwwOrder_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         Dim strCurrency As String = ""
         MyBase.oInitData()
         picSH.BringToFront()
@@ -159,7 +159,7 @@ Partial Public Class ufrmwwOrder
         Dim tbFind As Boolean
         Dim tbMain As DataRow
         Dim str1 As String = ""
-        Dim DuplKey As Object
+        Dim drLine As DataRow
         If txtYJRQ.Text = "" Then MsgBox(readValue("[预达日期]是必须设置的项", ShowTyp)) : Return False
         If txtKHJC.Text = "" Then MsgBox(readValue("[外协厂商]是必须设置的项", ShowTyp)) : Return False
         tbMain = edtForm.Mainds.Tables(myhashTab.Item("MASTTAB").ToString.Trim).Rows.Find(lbSysbh.Text.Trim)
@@ -213,9 +213,9 @@ Partial Public Class ufrmwwOrder
 
         edtForm.Mainds.Tables(myhashTab.Item("MASTTAB")).AcceptChanges()
 
-        For Each DuplKey In edtForm.Mainds.Tables("D1").Rows
-            If DuplKey.RowState <> DataRowState.Deleted Then
-                DuplKey.Item("DDNO") = txtBH.Text.Trim
+        For Each drLine In edtForm.Mainds.Tables("D1").Rows
+            If drLine.RowState <> DataRowState.Deleted Then
+                drLine.Item("DDNO") = txtBH.Text.Trim
             End If
         Next
 
