@@ -198,7 +198,7 @@ Public Class ufrmsysFace_WW
         End If
         ' If the updater cannot be started, Process.Start throws and Application.Exit is not
         ' reached.
-        System.Diagnostics.Process.Start((Application.StartupPath & "\UpSystem.exe"))
+        System.Diagnostics.Process.Start(Application.StartupPath & "\UpSystem.exe")
         Application.Exit()
     End Sub
 
@@ -213,8 +213,8 @@ Public Class ufrmsysFace_WW
             MsgBox(readValue("此项操作只有管理员才可以操作！管理员:SYS01", ShowTyp))
             Exit Sub
         End If
-        Dim ufrmXbak As New ufrmXBak
-        ufrmXbak.ShowDialog()
+        Dim ufrmBak As New ufrmXBak
+        ufrmBak.ShowDialog()
     End Sub
 
     Private Sub btnModpwd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnModpwd.Click

@@ -5,17 +5,16 @@ Partial Public Class ufrmwwOrder
     Inherits RALBETRA.ufrmMore
 
     ''' <summary>
-    ''' This allows digits, backspace (Chr(8)), and at most one "." and one "-" per box. The check
+    ''' This allows digits, backspace, and at most one "." and one "-" per box. The check
     ''' runs on keys only.
     ''' </summary>
     Private Sub txt_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtGJ0.KeyPress, txtQGSL0.KeyPress
-        Dim ll_s As String
-        ll_s = e.KeyChar
-        If ll_s.ToString.Trim = "." And CType(sender, System.Windows.Forms.TextBox).Text.IndexOf(".") >= 0 Then
+        Dim strKey As String = e.KeyChar
+        If strKey.Trim = "." And CType(sender, System.Windows.Forms.TextBox).Text.IndexOf(".") >= 0 Then
             e.Handled = True
-        ElseIf ll_s.ToString.Trim = "-" And CType(sender, System.Windows.Forms.TextBox).Text.IndexOf("-") >= 0 Then
+        ElseIf strKey.Trim = "-" And CType(sender, System.Windows.Forms.TextBox).Text.IndexOf("-") >= 0 Then
             e.Handled = True
-        ElseIf IsNumeric(e.KeyChar) Or ll_s.ToString.Trim = "." Or e.KeyChar = Chr(8) Or ll_s.ToString.Trim = "-" Then
+        ElseIf IsNumeric(e.KeyChar) Or strKey.Trim = "." Or e.KeyChar = ControlChars.Back Or strKey.Trim = "-" Then
             e.Handled = False
         Else
             e.Handled = True
@@ -224,9 +223,7 @@ Partial Public Class ufrmwwOrder
             strSYSBH = readValue(getFieldValue("TBWWFILE", "MAX(FileID)", "WHERE 1=1"), "")
             strSYSBH = IIf(strSYSBH = "", "0", strSYSBH)
 
-            Dim li As Integer
-            li = Convert.ToInt32(strSYSBH) + 1
-            strSYSBH = li.ToString.Trim
+            strSYSBH = (Convert.ToInt32(strSYSBH) + 1).ToString
 
             strName = System.IO.Path.GetFileName(strFile)
 
@@ -299,9 +296,7 @@ Partial Public Class ufrmwwOrder
             strFileID = readValue(getFieldValue("TBWWFILE", "MAX(FileID)", "WHERE 1=1"), "")
             strFileID = IIf(strFileID = "", "0", strFileID)
 
-            Dim li As Integer
-            li = Convert.ToInt32(strFileID) + 1
-            strFileID = li.ToString.Trim
+            strFileID = (Convert.ToInt32(strFileID) + 1).ToString
 
             strFileName = System.IO.Path.GetFileName(strFile)
 

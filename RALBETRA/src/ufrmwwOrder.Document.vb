@@ -81,10 +81,8 @@ Partial Public Class ufrmwwOrder
     End Sub
 
     Private Sub ufrmwwOrder_Shown(sender As Object, e As EventArgs) Handles Me.Shown
-        Dim strCurrency As String = ""
         MyBase.oInitData()
         picSH.BringToFront()
-        strCurrency = readValue(getFieldValue("tbsystyp", "val", "where kind=N'委外价格'"), "")
         txtXX.ReadOnly = True
         rmvDetail.MergeColumnNames.Add("DDNO")
         rmvDetail.MergeColumnNames.Add("DDRQ")

@@ -6,12 +6,11 @@ Partial Public Class ufrmwwOrder
     Friend Overrides Function oUnChkData(ByVal chkFlag As String, Optional ByVal chkFlagNam As String = "") As Boolean
         Dim thismaintemp As DataRow
         Dim thissqlstr As String
-        Dim thismydatrd As OleDbDataReader
         If sysUtils.readValue(chkFlagNam.Trim, sysUtils.ShowTyp) = sysUtils.readValue("反关闭", sysUtils.ShowTyp) Then
             thissqlstr = "update tbwwordet set QXSL=0 where bh=0" & Me.lbSysbh.Text.Trim
-            sysUtils.ExecSQL(thissqlstr, False, thismydatrd)
+            sysUtils.ExecSQL(thissqlstr)
             thissqlstr = "update tbwword set EXP='0' where sysbh=" & Me.lbSysbh.Text.Trim
-            sysUtils.ExecSQL(thissqlstr, False, thismydatrd)
+            sysUtils.ExecSQL(thissqlstr)
         End If
         thismaintemp = edtForm.Mainds.Tables(myhashTab("MASTTAB").ToString.Trim).Rows.Find(Me.lbSysbh.Text.Trim)
         If thismaintemp Is Nothing Or sysUtils.readValue(chkFlagNam, "") = "" Then
@@ -106,10 +105,9 @@ Partial Public Class ufrmwwOrder
                 If Not cmbDW0.Items.Contains(thisdgvr.Cells("单位1").Value.ToString.Trim) Then cmbDW0.Items.Add(thisdgvr.Cells("单位1").Value.ToString.Trim)
                 cmbTyprat0.Items.Add("1")
                 lbph0.Text = thisdgvr.Cells("sysbh").Value.ToString.Trim
-                stockNum = "0"
-                txtGJ0.Text = IIf(stockNum.Trim = "", "0", stockNum)
+                txtGJ0.Text = "0"
                 txtGE0.Text = "0"
-                txtQGSL0.Text = CDec(0)
+                txtQGSL0.Text = "0"
             Next
             Return (sysUtils.pubTempHash2.Count >= 1)
         ElseIf CInt(stockNum) = 1 Then
@@ -128,10 +126,9 @@ Partial Public Class ufrmwwOrder
                 lbph0.Text = sysUtils.readValue(sysUtils.pubRead1.GetValue(11), "").Trim
                 If Not cmbDW0.Items.Contains(sysUtils.readValue(sysUtils.pubRead1.GetValue(3), "").Trim) Then cmbDW0.Items.Add(sysUtils.readValue(sysUtils.pubRead1.GetValue(3), "").Trim)
                 cmbTyprat0.Items.Add(sysUtils.readValue(sysUtils.pubRead1.GetValue(4), "").Trim)
-                stockNum = "0"
-                txtGJ0.Text = IIf(stockNum.Trim = "", "0", stockNum.Trim)
+                txtGJ0.Text = "0"
                 txtGE0.Text = "0"
-                txtQGSL0.Text = CDec(0)
+                txtQGSL0.Text = "0"
             Loop
             Return (Me.lbph0.Text.Trim <> "0")
         Else
@@ -225,42 +222,38 @@ Partial Public Class ufrmwwOrder
         showDat(txtYQRQ)
     End Sub
     Friend Overrides Function getImpcond(ByVal intflag As Integer, Optional ByVal strSour As String = "", Optional ByVal strDest As String = "") As String
-        Dim thissql As String = ""
-        Dim thiscolFld As String = ""
         If ((intflag > 0) And (intflag < 7)) Then
-            sysUtils.pubStrTmp1 = CStr(2)
-            If intflag = 1 Then thiscolFld = "YRKL" : Return thiscolFld
-            If intflag = 2 Then thiscolFld = "XC" : Return thiscolFld
-            If intflag = 3 Then thiscolFld = "SLRATE" : Return thiscolFld
-            If intflag = 4 Then thiscolFld = "0" : Return thiscolFld
-            If intflag = 5 Then thiscolFld = "line" : Return thiscolFld
-            If intflag = 6 Then thiscolFld = IIf(txtSL.Text = "", "0", txtSL.Text.Trim)
-            Return thiscolFld
+            sysUtils.pubStrTmp1 = "2"
+            If intflag = 1 Then Return "YRKL"
+            If intflag = 2 Then Return "XC"
+            If intflag = 3 Then Return "SLRATE"
+            If intflag = 4 Then Return "0"
+            If intflag = 5 Then Return "line"
+            If intflag = 6 Then Return IIf(txtSL.Text = "", "0", txtSL.Text.Trim)
+            Return ""
         ElseIf (intflag = 10) And (strSour.Trim = "vtbcgrequstW") Then
-            sysUtils.pubStrTmp1 = CStr(0)
+            sysUtils.pubStrTmp1 = "0"
             Return "(isnull(XDSL,0)=0) and (JH=0) and (isnull(QRJG,0)=1)"
         ElseIf (intflag = 10) And (strSour.Trim = "vtbwwpland") Then
-            sysUtils.pubStrTmp1 = CStr(0)
+            sysUtils.pubStrTmp1 = "0"
             Return "(isnull(XDSL,0)<(isnull(JHSL,0)-isnull(CXSL,0))) and (mrp=0) and (isnull(SHJG,0)=1)"
         ElseIf (intflag = 15) Then
             Return IIf(Me.txtKHJC.Text.Trim = "", sysUtils.readValue("提醒：引入操作之前要先选定供商商！", sysUtils.ShowTyp), "")
         ElseIf (intflag = 20) Then
             ' 按加工方式 进行回写单价
-            Dim thisLpbh As String = ""
             Dim thiscol As String = ""
             Dim thisrow As DataRow
             For Each thisrow In DsMain.Tables("D1").Rows
                 If thisrow.RowState <> DataRowState.Deleted Then
                     thiscol = thisrow("JGFS")
-                    thisLpbh = "0"
-                    thisrow("DJ") = IIf(thisLpbh = "", "0", thisLpbh.Trim)
+                    thisrow("DJ") = "0"
                     thisrow("JE") = Format(CDbl(IIf(sysUtils.readValue(thisrow("DJ"), "") = "", "0", (thisrow("DJ")))) * CDbl(IIf(sysUtils.readValue(thisrow("SL"), "") = "", "0", (thisrow("SL")))), "0.0000")
                 End If
             Next
             grdDoubleClick(Nothing, Nothing)   '金额合计
             Return ""
         Else
-            sysUtils.pubStrTmp1 = CStr(2)
+            sysUtils.pubStrTmp1 = "2"
             Return ""
         End If
     End Function
