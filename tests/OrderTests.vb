@@ -1,4 +1,4 @@
-''' <summary>The order form on its base ufrmMore (issues 5 and 7): browse, open, add, save, delete, refresh, approve.</summary>
+''' <summary>The order form on its base ufrmMore: browse, open, add, save, delete, refresh, approve.</summary>
 <Collection("db")>
 Public Class OrderTests
 

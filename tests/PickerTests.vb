@@ -1,4 +1,4 @@
-''' <summary>The order lines (issue 6): pickers, line entry, amounts, type lists, dates, attachments.</summary>
+''' <summary>The order lines: pickers, line entry, amounts, type lists, dates, attachments.</summary>
 <Collection("db")>
 Public Class PickerTests
 

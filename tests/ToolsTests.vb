@@ -1,4 +1,4 @@
-''' <summary>The start screen's tools (issue 4): parameters, backup, password, lock, messages, closing orders.</summary>
+''' <summary>The start screen's tools: parameters, backup, password, lock, messages, closing orders.</summary>
 <Collection("db")>
 Public Class ToolsTests
 
