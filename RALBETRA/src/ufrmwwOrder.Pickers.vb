@@ -1,4 +1,3 @@
-Imports OleDb
 Imports MicoLibrary
 Partial Public Class ufrmwwOrder
     Inherits RALBETRA.ufrmMore
